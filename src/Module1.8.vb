@@ -1,0 +1,539 @@
+Imports MigraDoc.DocumentObjectModel
+Imports PdfSharp.Drawing
+Imports MigraDoc.DocumentObjectModel.Tables
+Imports MigraDoc.DocumentObjectModel.Styles
+
+Imports MigraDoc.RtfRendering
+
+Partial Module Module1
+
+    '__________________________________________________________________________________________________________
+
+
+    '_______________________________________________________________________________________________________________
+    Public Sub FindBBCut_E(ByVal i As Integer)
+        ' Finds where the cut bottom bars of span i can stop, leaving the main bars alone. X1 and
+        ' X2 must already hold the caller's starting ends, because the result is never closer to
+        ' the peak than they are.
+        Dim Sec As SectionCheckPoint, db As Integer
+        Dim x As Single, bcut As Single, _s As Single
+        Dim sf As Single, k As Integer, ds As Single
+        db = Br.ESBBMain(i).Bar
+        ' This is the area of the main bars alone, and each cut point is where the required asp
+        ' falls to this value.
+        _s = AsBar(Br.ESBBMain(i).Bar) * 6 / Br.ESBspa
+        bcut = 0
+        ' The extension uses the depth at section 7 only.
+        Br.ESBBcut(i).ext1 = get_posext(i, DE_E(Br.ESBBcut(i).Bar - 4, i, 7).dpos, bardia(Br.ESBBcut(i).Bar))
+        ' Sections 0 to 7 are searched expecting asp to rise. Linear interpolation between the two
+        ' bracketing sections gives the crossing. For example, asp 0.2 and 0.4 at x = 1.0 and 2.0
+        ' with _s = 0.3 gives sf = 0.5 and bcut = 1.5. If no pair brackets _s, bcut stays 0.
+        For k = 0 To 6
+            If ((_s >= DE_E(db - 4, i, k).asp) And (_s <= DE_E(db - 4, i, k + 1).asp)) Then
+                sf = (_s - DE_E(db - 4, i, k).asp) / (DE_E(db - 4, i, k + 1).asp - DE_E(db - 4, i, k).asp)
+                bcut = SD(i, k).x + sf * (SD(i, k + 1).x - SD(i, k).x)
+                Exit For
+            End If
+        Next
+        If (Br.ESBBcut(i).X1 < bcut) Then bcut = Br.ESBBcut(i).X1
+        Br.ESBBcut(i).X1 = bcut - Br.ESBBcut(i).ext1
+        If Br.ESBBcut(i).X1 < 0 Then Br.ESBBcut(i).X1 = 0
+
+        ' The cut point moves toward the support in 0.05 steps. It stops when the area exceeds the
+        ' requirement and the spacing limit is either absent or larger than twice ESBspa, or when
+        ' X1 reaches 0.
+        If Br.ESBBcut(i).X1 > 0 Then
+            bcut = Br.ESBBcut(i).X1 + Br.ESBBcut(i).ext1
+            Do
+                Sec = getBottomSection_E(i, bcut)
+                If Sec.AsP > Sec.AsR Then
+                    If Sec.Smax <= 0 Then Exit Do
+                    If Sec.Smax > 2 * Br.ESBspa Then Exit Do
+                End If
+                bcut -= 0.05
+                Br.ESBBcut(i).X1 = bcut - Br.ESBBcut(i).ext1
+            Loop While Br.ESBBcut(i).X1 > 0
+            If Br.ESBBcut(i).X1 < 0 Then Br.ESBBcut(i).X1 = 0
+        End If
+
+        bcut = Br.l(i)
+        Br.ESBBcut(i).ext2 = get_posext(i, DE_E(Br.ESBBcut(i).Bar - 4, i, 7).dpos, bardia(Br.ESBBcut(i).Bar))
+        ' Sections 7 to 14 are searched expecting asp to fall, so the bracket test is reversed. If
+        ' no pair brackets _s, bcut keeps the span length.
+        For k = 7 To 13
+            If ((_s <= DE_E(db - 4, i, k).asp) And (_s >= DE_E(db - 4, i, k + 1).asp)) Then
+                sf = (_s - DE_E(db - 4, i, k).asp) / (DE_E(db - 4, i, k + 1).asp - DE_E(db - 4, i, k).asp)
+                bcut = SD(i, k).x + sf * (SD(i, k + 1).x - SD(i, k).x)
+                Exit For
+            End If
+        Next
+
+        If (Br.ESBBcut(i).X2 > bcut) Then bcut = Br.ESBBcut(i).X2
+        Br.ESBBcut(i).X2 = bcut + Br.ESBBcut(i).ext2
+        If Br.ESBBcut(i).X2 > Br.l(i) Then Br.ESBBcut(i).X2 = Br.l(i)
+        ' Same walk as on the left, moving toward the right support and capped at l(i).
+        If Br.ESBBcut(i).X2 < Br.l(i) Then
+            bcut = Br.ESBBcut(i).X2 - Br.ESBBcut(i).ext2
+            Do
+                Sec = getBottomSection_E(i, bcut)
+                If Sec.AsP > Sec.AsR Then
+                    If Sec.Smax <= 0 Then Exit Do
+                    If Sec.Smax > 2 * Br.ESBspa Then Exit Do
+                End If
+                bcut += 0.05
+                Br.ESBBcut(i).X2 = bcut + Br.ESBBcut(i).ext2
+            Loop While Br.ESBBcut(i).X2 < Br.l(i)
+            If Br.ESBBcut(i).X2 > Br.l(i) Then Br.ESBBcut(i).X2 = Br.l(i)
+        End If
+
+        ' Stored ends are rounded to 3 decimals, with halves rounded away from zero.
+        Br.ESBBcut(i).X1 = Math.Round(Br.ESBBcut(i).X1, 3, MidpointRounding.AwayFromZero)
+        Br.ESBBcut(i).X2 = Math.Round(Br.ESBBcut(i).X2, 3, MidpointRounding.AwayFromZero)
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Finds the ends of the top bars over the support between span i-1 and span i. X1 is measured
+    ''' along span i-1 and X2 along span i.
+    ''' </summary>
+    Public Sub FindTBCut_E(ByVal i As Integer)
+        Dim sf As Single, x As Single, k As Integer
+        Dim _s As Single, e As Single, tcut As Single, db As Integer, Sec As SectionCheckPoint
+        Dim kmin As Integer, kmax As Integer, lmin As Single
+        db = Br.ESTBMain(i).Bar
+        _s = AsBar(Br.ESTBMain(i).Bar) * 6 / Br.ESTSpa
+        ' Over the support at i = 2, the whole of span 1 is searched and the bar may run back to
+        ' its start. Elsewhere only the right half of span i-1 is searched, and the bar never
+        ' reaches past its midspan.
+        If i = 2 Then
+            kmin = 0
+            kmax = 13
+            lmin = 0
+        Else
+            kmin = 7
+            kmax = 13
+            lmin = Br.l(i - 1) / 2
+        End If
+        Br.ESTBcut(i).ext1 = get_negext(i - 1, DE_E(Br.ESTBcut(i).Bar - 4, i - 1, 7).dneg, bardia(Br.ESTBcut(i).Bar))
+        For k = kmin To kmax
+            If ((_s >= DE_E(db - 4, i - 1, k).asn) And (_s <= DE_E(db - 4, i - 1, k + 1).asn)) Then
+                sf = (_s - DE_E(db - 4, i - 1, k).asn) / (DE_E(db - 4, i - 1, k + 1).asn - DE_E(db - 4, i - 1, k).asn)
+                tcut = SD(i - 1, k).x + sf * (SD(i - 1, k + 1).x - SD(i - 1, k).x)
+                ' The depth dneg is interpolated with the same sf, so the extension matches the
+                ' depth at the cut point rather than at midspan.
+                e = DE_E(Br.ESTBcut(i).Bar - 4, i - 1, k).dneg + sf * (DE_E(Br.ESTBcut(i).Bar - 4, i - 1, k + 1).dneg - DE_E(Br.ESTBcut(i).Bar - 4, i - 1, k).dneg)
+                Br.ESTBcut(i).ext1 = get_negext(i - 1, e, bardia(Br.ESTBcut(i).Bar))
+                Exit For
+            End If
+        Next
+
+        If (Br.ESTBcut(i).X1 < tcut) Then tcut = Br.ESTBcut(i).X1
+        Br.ESTBcut(i).X1 = tcut - Br.ESTBcut(i).ext1
+        If Br.ESTBcut(i).X1 < lmin Then Br.ESTBcut(i).X1 = lmin
+
+        tcut = Br.ESTBcut(i).X1 + Br.ESTBcut(i).ext1
+        If Br.ESTBcut(i).X1 > lmin Then
+            tcut = Br.ESTBcut(i).X1 + Br.ESTBcut(i).ext1
+            Do
+                ' Each step derives the depth again at the current tcut, and from it ext1, because
+                ' the extension varies along the span.
+                For k = kmin To kmax
+                    If ((tcut >= SD(i - 1, k).x) And (tcut <= SD(i - 1, k + 1).x)) Then
+                        sf = (tcut - SD(i - 1, k).x) / (SD(i - 1, k + 1).x - SD(i - 1, k).x)
+                        e = DE_E(Br.ESTBcut(i).Bar - 4, i - 1, k).dneg + sf * (DE_E(Br.ESTBcut(i).Bar - 4, i - 1, k + 1).dneg - DE_E(Br.ESTBcut(i).Bar - 4, i - 1, k).dneg)
+                        Br.ESTBcut(i).ext1 = get_negext(i - 1, e, bardia(Br.ESTBcut(i).Bar))
+                        Exit For
+                    End If
+                Next
+                Sec = getTopSection_E((i - 1), Br.ESTBcut(i).Bar, tcut)
+                If Sec.AsP > Sec.AsR Then
+                    If Sec.Smax <= 0 Then Exit Do
+                    If Sec.Smax > 2 * Br.ESTSpa Then Exit Do
+                End If
+                tcut -= 0.05
+                Br.ESTBcut(i).X1 = tcut - Br.ESTBcut(i).ext1
+            Loop While Br.ESTBcut(i).X1 > lmin
+            If Br.ESTBcut(i).X1 < lmin Then Br.ESTBcut(i).X1 = lmin
+        End If
+
+        ' This mirrors part A. At the last span the bar may run to the far end, and otherwise it
+        ' stops at the midspan of span i.
+        If i = Br.nspans Then
+            kmin = 0
+            kmax = 13
+            lmin = Br.l(i)
+        Else
+            kmin = 0
+            kmax = 6
+            lmin = Br.l(i) / 2
+        End If
+        'part B
+        Br.ESTBcut(i).ext2 = get_negext(i, DE_E(Br.ESTBcut(i).Bar - 4, i, 7).dneg, bardia(Br.ESTBcut(i).Bar))
+        For k = kmin To kmax
+            If ((_s <= DE_E(db - 4, i, k).asn) And (_s >= DE_E(db - 4, i, k + 1).asn)) Then
+                sf = (_s - DE_E(db - 4, i, k).asn) / (DE_E(db - 4, i, k + 1).asn - DE_E(db - 4, i, k).asn)
+                tcut = SD(i, k).x + sf * (SD(i, k + 1).x - SD(i, k).x)
+                e = DE_E(Br.ESTBcut(i).Bar - 4, i, k).dneg + sf * (DE_E(Br.ESTBcut(i).Bar - 4, i, k + 1).dneg - DE_E(Br.ESTBcut(i).Bar - 4, i, k).dneg)
+                Br.ESTBcut(i).ext2 = get_negext(i, e, bardia(Br.ESTBcut(i).Bar))
+                Exit For
+            End If
+        Next
+
+        If (Br.ESTBcut(i).X2 > tcut) Then tcut = Br.ESTBcut(i).X2
+        Br.ESTBcut(i).X2 = tcut + Br.ESTBcut(i).ext2
+        If Br.ESTBcut(i).X2 > lmin Then Br.ESTBcut(i).X2 = lmin
+        If Br.ESTBcut(i).X2 < lmin Then
+            tcut = Br.ESTBcut(i).X2 - Br.ESTBcut(i).ext2
+            Do
+                For k = kmin To kmax
+                    If ((tcut >= SD(i, k).x) And (tcut <= SD(i, k + 1).x)) Then
+                        sf = (tcut - SD(i, k).x) / (SD(i, k + 1).x - SD(i, k).x)
+                        e = DE_E(Br.ESTBcut(i).Bar - 4, i, k).dneg + sf * (DE_E(Br.ESTBcut(i).Bar - 4, i, k + 1).dneg - DE_E(Br.ESTBcut(i).Bar - 4, i, k).dneg)
+                        Br.ESTBcut(i).ext2 = get_negext(i, e, bardia(Br.ESTBcut(i).Bar))
+                        Exit For
+                    End If
+                Next
+                Sec = getTopSection_E(i, Br.ESTBcut(i).Bar, tcut)
+                If Sec.AsP > Sec.AsR Then
+                    If Sec.Smax <= 0 Then Exit Do
+                    If Sec.Smax > 2 * Br.ESTSpa Then Exit Do
+                End If
+                tcut += 0.05
+                Br.ESTBcut(i).X2 = tcut + Br.ESTBcut(i).ext2
+            Loop While tcut + Br.ESTBcut(i).ext2 < lmin
+            If Br.ESTBcut(i).X2 > lmin Then Br.ESTBcut(i).X2 = lmin
+        End If
+
+        Br.ESTBcut(i).X1 = Math.Round(Br.ESTBcut(i).X1, 3, MidpointRounding.AwayFromZero)
+        Br.ESTBcut(i).X2 = Math.Round(Br.ESTBcut(i).X2, 3, MidpointRounding.AwayFromZero)
+
+    End Sub
+
+    ''' <summary>
+    ''' Sizes the bottom bars span by span under one common spacing, then places the cut bars. The
+    ''' return type is Integer, so True comes back as -1 and False as 0.
+    ''' </summary>
+    Public Function ResetBottomBars_I(ByVal mb As Integer) As Integer
+        Dim cdsp As Single, i As Integer, c As SectionCheckPoint, j As Integer, ds As Integer, k As Single, jmax As Integer, maxbar As Integer, asreq As Single
+        For i = 1 To Br.nspans
+            Br.ISBBspliceL1(i).Bar = 0
+            Br.ISBBspliceL2(i).Bar = 0
+            Br.ISBBspliceR1(i).Bar = 0
+            Br.ISBBspliceR2(i).Bar = 0
+        Next
+
+        For i = 1 To Br.nspans
+            Br.ISBBMain(i).X1 = 0
+            Br.ISBBMain(i).X2 = Br.l(i)
+            Br.ISBBMain(i).L = Br.ISBBMain(i).X2 - Br.ISBBMain(i).X1
+            Br.ISBBMain(i).Reff = 100
+
+            Br.ISBBcut(i).X1 = 0
+            Br.ISBBcut(i).X2 = Br.l(i)
+            Br.ISBBcut(i).Reff = 100
+            Br.ISBBcut(i).L = Br.ISBBcut(i).X2 - Br.ISBBcut(i).X1
+        Next
+
+        cdsp = Br.ISBspa
+        j = 0
+        maxbar = mb
+
+
+        Do
+            j += 1
+            Br.ISBBMain(j).Bar = 4
+            Br.ISBBcut(j).Bar = 4
+
+4:          asreq = 0
+            k = Br.ISBBMain(j).Bar
+            If (Br.ISBBcut(j).Bar > k) Then k = Br.ISBBcut(j).Bar
+            For ds = 0 To 14
+                ' The design tables are indexed by bar size minus 4 and are read at the larger of
+                ' the two sizes.
+                If (DE_I(k - 4, j, ds).asp > asreq) Then
+                    asreq = DE_I(k - 4, j, ds).asp
+                    jmax = ds
+                End If
+            Next
+            ' Provided area is the sum of both bar areas times 6 over the spacing, e.g. (0.2 +
+            ' 0.2) * 6 / 12 = 0.2. It must strictly exceed the largest asp of the 15 sections, and
+            ' jmax keeps the index of that section.
+            If ((AsBar(Br.ISBBMain(j).Bar) + AsBar(Br.ISBBcut(j).Bar)) * 6 / Br.ISBspa > asreq) Then GoTo 2
+            ' Once both bars reach maxbar, the spacing shrinks instead. Above 5 it drops by 0.5.
+            ' From 5 down to 1, maxbar is first raised to 11, and after that the spacing drops by
+            ' 0.25. From 1 down to 0.1 it drops by 0.1. Below 0.1 sizing fails.
+            If (Br.ISBBMain(j).Bar = maxbar) Then
+                If (Br.ISBBcut(j).Bar = maxbar) Then
+                    If (Br.ISBspa > 5) Then
+                        Br.ISBspa -= 0.5
+                    ElseIf (Br.ISBspa <= 5) And (Br.ISBspa > 1) Then
+                        If (maxbar <> 11) Then
+                            maxbar = 11
+                        Else
+                            Br.ISBspa -= 0.25
+                        End If
+                    ElseIf (Br.ISBspa <= 1) And (Br.ISBspa >= 0.1) Then
+                        Br.ISBspa -= 0.1
+                    Else
+                        ResetBottomBars_I = False
+                        Exit Function
+                    End If
+                Else
+                    Br.ISBBcut(j).Bar += 1
+                End If
+            Else
+                ' Sizes climb in the order (main, cut) = (4,4), (5,4), (5,5), (6,4), (6,5), (6,6),
+                ' (7,5) and so on. The cut bar never exceeds the main bar and drops one size each
+                ' time the main bar grows.
+                If (Br.ISBBMain(j).Bar > Br.ISBBcut(j).Bar) Then
+                    Br.ISBBcut(j).Bar += 1
+                Else
+                    Br.ISBBMain(j).Bar += 1
+                    If Br.ISBBcut(j).Bar = 4 Then
+                    Else
+                        Br.ISBBcut(j).Bar -= 1
+                    End If
+                End If
+            End If
+            GoTo 4
+2:          setBottomBarSections_I()
+            ' Both extensions use the depth at section 7, and both are derived again after every
+            ' size change.
+            Br.ISBBcut(j).Ld = GetBB_Ld(Br.ISBBcut(j).Bar)
+            Br.ISBBcut(j).ext1 = get_posext(j, DE_I((Br.ISBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ISBBcut(j).Bar))
+            Br.ISBBcut(j).ext2 = get_posext(j, DE_I((Br.ISBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ISBBcut(j).Bar))
+            c = getBottomSection_I(j, SD(j, jmax).x)
+            ' An Smax of zero or less means no spacing limit at this section. Otherwise the
+            ' spacing must stay below Smax and the area must exceed the requirement, or sizing
+            ' resumes at label 3.
+            If (c.Smax > 0 AndAlso (c.Smax < Br.ISBspa Or c.AsP < c.AsR)) Then
+3:              If (Br.ISBBMain(j).Bar = maxbar) Then
+                    If (Br.ISBBcut(j).Bar = maxbar) Then
+                        If (Br.ISBspa > 5) Then
+                            Br.ISBspa -= 0.5
+                        ElseIf (Br.ISBspa <= 5) And (Br.ISBspa > 1) Then
+                            If (maxbar <> 11) Then
+                                maxbar = 11
+                                GoTo 5
+                            Else
+                                Br.ISBspa -= 0.25
+                            End If
+                        ElseIf (Br.ISBspa <= 1) And (Br.ISBspa >= 0.1) Then
+                            Br.ISBspa -= 0.1
+                        Else
+                            ResetBottomBars_I = False
+                            Exit Function
+                        End If
+                    Else
+                        Br.ISBBcut(j).Bar += 1
+                    End If
+                Else
+                    If (Br.ISBBMain(j).Bar > Br.ISBBcut(j).Bar) Then
+                        Br.ISBBcut(j).Bar += 1
+                    Else
+                        Br.ISBBMain(j).Bar += 1
+                        If Br.ISBBcut(j).Bar = 4 Then
+                        Else
+                            Br.ISBBcut(j).Bar -= 1
+                        End If
+                    End If
+                End If
+                setBottomBarSections_I()
+                Br.ISBBcut(j).Ld = GetBB_Ld(Br.ISBBcut(j).Bar)
+                Br.ISBBcut(j).ext1 = get_posext(j, DE_I((Br.ISBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ISBBcut(j).Bar))
+                Br.ISBBcut(j).ext2 = get_posext(j, DE_I((Br.ISBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ISBBcut(j).Bar))
+                c = getBottomSection_I(j, SD(j, jmax).x)
+                If ((c.AsP > c.AsR) AndAlso (c.Smax <= 0)) Then
+                Else
+5:                  If (Br.ISBspa >= c.Smax) Or (c.AsP <= c.AsR) Then GoTo 3
+                End If
+            End If
+            ' Spacing is one value shared by all spans, so a change made while sizing span j voids
+            ' the sizes already picked for earlier spans. Setting j = 0 restarts at span 1, and
+            ' each span starts again from size 4. The loop ends only after a full pass with no
+            ' spacing change.
+            If Br.ISBspa <> cdsp Then
+                cdsp = Br.ISBspa
+                j = 0
+            End If
+        Loop While j <> Br.nspans
+
+        For j = 1 To Br.nspans
+            asreq = 0
+            k = Br.ISBBMain(j).Bar
+            If (Br.ISBBcut(j).Bar > k) Then k = Br.ISBBcut(j).Bar
+            For ds = 0 To 14
+                If (DE_I(k - 4, j, ds).asp > asreq) Then
+                    asreq = DE_I(k - 4, j, ds).asp
+                    jmax = ds
+                End If
+            Next
+
+            Br.ISBBcut(j).Ld = GetBB_Ld(Br.ISBBcut(j).Bar)
+            ' The cut bar first spans Ld on either side of the peak section, and FindBBCut_I then
+            ' sets the final ends.
+            Br.ISBBcut(j).X1 = SD(j, jmax).x - Br.ISBBcut(j).Ld
+            Br.ISBBcut(j).X2 = SD(j, jmax).x + Br.ISBBcut(j).Ld
+            FindBBCut_I(j)
+            Br.ISBBcut(j).L = Br.ISBBcut(j).X2 - Br.ISBBcut(j).X1
+        Next
+
+        ResetBottomBars_I = True
+    End Function
+
+    ''' <summary>
+    ''' Same sizing as ResetBottomBars_I using the E data. It returns -1 on success and 0 on
+    ''' failure.
+    ''' </summary>
+    Public Function ResetBottomBars_E(ByVal mb As Integer) As Integer
+        Dim cdsp As Single, i As Integer, c As SectionCheckPoint, j As Integer, ds As Integer, k As Single, jmax As Integer, maxbar As Integer, asreq As Single
+        For i = 1 To Br.nspans
+            Br.ESBBspliceL1(i).Bar = 0
+            Br.ESBBspliceL2(i).Bar = 0
+            Br.ESBBspliceR1(i).Bar = 0
+            Br.ESBBspliceR2(i).Bar = 0
+        Next
+
+        For i = 1 To Br.nspans
+            Br.ESBBMain(i).X1 = 0
+            Br.ESBBMain(i).X2 = Br.l(i)
+            Br.ESBBMain(i).L = Br.ESBBMain(i).X2 - Br.ESBBMain(i).X1
+            Br.ESBBMain(i).Reff = 100
+
+            Br.ESBBcut(i).X1 = 0
+            Br.ESBBcut(i).X2 = Br.l(i)
+            Br.ESBBcut(i).Reff = 100
+            Br.ESBBcut(i).L = Br.ESBBcut(i).X2 - Br.ESBBcut(i).X1
+        Next
+
+        cdsp = Br.ESBspa
+        j = 0
+        maxbar = mb
+
+
+        Do
+            j += 1
+            Br.ESBBMain(j).Bar = 4
+            Br.ESBBcut(j).Bar = 4
+
+4:          asreq = 0
+            k = Br.ESBBMain(j).Bar
+            If (Br.ESBBcut(j).Bar > k) Then k = Br.ESBBcut(j).Bar
+            For ds = 0 To 14
+                If (DE_E(k - 4, j, ds).asp > asreq) Then
+                    asreq = DE_E(k - 4, j, ds).asp
+                    jmax = ds
+                End If
+            Next
+            If ((AsBar(Br.ESBBMain(j).Bar) + AsBar(Br.ESBBcut(j).Bar)) * 6 / Br.ESBspa > asreq) Then GoTo 2
+            If (Br.ESBBMain(j).Bar = maxbar) Then
+                If (Br.ESBBcut(j).Bar = maxbar) Then
+                    If (Br.ESBspa > 5) Then
+                        Br.ESBspa -= 0.5
+                    ElseIf (Br.ESBspa <= 5) And (Br.ESBspa > 1) Then
+                        If (maxbar <> 11) Then
+                            maxbar = 11
+                        Else
+                            Br.ESBspa -= 0.25
+                        End If
+                    ElseIf (Br.ESBspa <= 1) And (Br.ESBspa >= 0.1) Then
+                        Br.ESBspa -= 0.1
+                    Else
+                        ResetBottomBars_E = False
+                        Exit Function
+                    End If
+                Else
+                    Br.ESBBcut(j).Bar += 1
+                End If
+            Else
+                If (Br.ESBBMain(j).Bar > Br.ESBBcut(j).Bar) Then
+                    Br.ESBBcut(j).Bar += 1
+                Else
+                    Br.ESBBMain(j).Bar += 1
+                    If Br.ESBBcut(j).Bar = 4 Then
+                    Else
+                        Br.ESBBcut(j).Bar -= 1
+                    End If
+                End If
+            End If
+            GoTo 4
+2:          setBottomBarSections_E()
+            Br.ESBBcut(j).Ld = GetBB_Ld(Br.ESBBcut(j).Bar)
+            Br.ESBBcut(j).ext1 = get_posext(j, DE_E((Br.ESBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ESBBcut(j).Bar))
+            Br.ESBBcut(j).ext2 = get_posext(j, DE_E((Br.ESBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ESBBcut(j).Bar))
+            c = getBottomSection_E(j, SD(j, jmax).x)
+            If (c.Smax > 0 AndAlso (c.Smax < Br.ESBspa Or c.AsP < c.AsR)) Then
+3:              If (Br.ESBBMain(j).Bar = maxbar) Then
+                    If (Br.ESBBcut(j).Bar = maxbar) Then
+                        If (Br.ESBspa > 5) Then
+                            Br.ESBspa -= 0.5
+                        ElseIf (Br.ESBspa <= 5) And (Br.ESBspa > 1) Then
+                            If (maxbar <> 11) Then
+                                maxbar = 11
+                                GoTo 5
+                            Else
+                                Br.ESBspa -= 0.25
+                            End If
+                        ElseIf (Br.ESBspa <= 1) And (Br.ESBspa >= 0.1) Then
+                            Br.ESBspa -= 0.1
+                        Else
+                            ResetBottomBars_E = False
+                            Exit Function
+                        End If
+                    Else
+                        Br.ESBBcut(j).Bar += 1
+                    End If
+                Else
+                    If (Br.ESBBMain(j).Bar > Br.ESBBcut(j).Bar) Then
+                        Br.ESBBcut(j).Bar += 1
+                    Else
+                        Br.ESBBMain(j).Bar += 1
+                        If Br.ESBBcut(j).Bar = 4 Then
+                        Else
+                            Br.ESBBcut(j).Bar -= 1
+                        End If
+                    End If
+                End If
+                setBottomBarSections_E()
+                Br.ESBBcut(j).Ld = GetBB_Ld(Br.ESBBcut(j).Bar)
+                Br.ESBBcut(j).ext1 = get_posext(j, DE_E((Br.ESBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ESBBcut(j).Bar))
+                Br.ESBBcut(j).ext2 = get_posext(j, DE_E((Br.ESBBcut(j).Bar - 4), j, 7).dpos, bardia(Br.ESBBcut(j).Bar))
+                c = getBottomSection_E(j, SD(j, jmax).x)
+                If ((c.AsP > c.AsR) AndAlso (c.Smax <= 0)) Then
+                Else
+5:                  If (Br.ESBspa >= c.Smax) Or (c.AsP <= c.AsR) Then GoTo 3
+                End If
+            End If
+            If Br.ESBspa <> cdsp Then
+                cdsp = Br.ESBspa
+                j = 0
+            End If
+        Loop While j <> Br.nspans
+
+        For j = 1 To Br.nspans
+            asreq = 0
+            k = Br.ESBBMain(j).Bar
+            If (Br.ESBBcut(j).Bar > k) Then k = Br.ESBBcut(j).Bar
+            For ds = 0 To 14
+                If (DE_E(k - 4, j, ds).asp > asreq) Then
+                    asreq = DE_E(k - 4, j, ds).asp
+                    jmax = ds
+                End If
+            Next
+
+            Br.ESBBcut(j).Ld = GetBB_Ld(Br.ESBBcut(j).Bar)
+            ' FindBBCut_E keeps whichever end lies further from the peak, this one or the
+            ' area-crossing point. So the cut bar runs at least Ld past the peak on each side
+            ' before its extension is added.
+            Br.ESBBcut(j).X1 = SD(j, jmax).x - Br.ESBBcut(j).Ld
+            Br.ESBBcut(j).X2 = SD(j, jmax).x + Br.ESBBcut(j).Ld
+            FindBBCut_E(j)
+            Br.ESBBcut(j).L = Br.ESBBcut(j).X2 - Br.ESBBcut(j).X1
+        Next
+
+        ResetBottomBars_E = True
+    End Function
+
+
+End Module
