@@ -364,7 +364,7 @@ Partial Module Module1
     ''' </summary>
     Function get_fatigue(i As Integer, AtX As Single, d As Single, drev As Single, Asrev As Single, b As Single, h As Single, AsAtX As Single, cbari As Integer, Mfmax As Single, Mfmin As Single) As FatigueCalc
         ' This is the modular ratio n = 29000 / Ec, not Ec itself.
-        Dim Ec As Single = 29000 / Br.get_Ec
+        Dim Ec As Single = 29000 / Br.Ec
         Dim k As Single
         Dim j As Single
         Dim fsmax As Single

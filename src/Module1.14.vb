@@ -38,14 +38,14 @@ Partial Module Module1
 
         CantSpa = Support(s).Overhang
         If Br.ISFullLoad Then
-            ISL = LoadFactor(Br.ISLF) * (Br.ISLineLoad * RDfull(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
+            ISL = get_LoadFactor(Br.ISLF) * (Br.ISLineLoad * RDfull(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
         Else
-            ISL = LoadFactor(Br.ISLF) * (Br.ISLineLoad * RDmax(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
+            ISL = get_LoadFactor(Br.ISLF) * (Br.ISLineLoad * RDmax(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
         End If
         If Br.ESFullLoad Then
-            ELL = LoadFactor(Br.ESLF) * (Br.ESLineLoad * RDfull(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
+            ELL = get_LoadFactor(Br.ESLF) * (Br.ESLineLoad * RDfull(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
         Else
-            ELL = LoadFactor(Br.ESLF) * (Br.ESLineLoad * RDmax(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
+            ELL = get_LoadFactor(Br.ESLF) * (Br.ESLineLoad * RDmax(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
         End If
         ELD = 1.25 * (Br.ESDL * RDfull(s) / 1000) * Cos(Br.skew * 3.14159 / 180)
 

@@ -1,12 +1,6 @@
-Module Module1
+Partial Module Module1
     Public SaveFile As String
     Public CurrentVersion As String
-
-    Public Br As V_Slab_5_Data
-    Public SV() As SpecialVehicle
-    Public Support() As CapData
-    Public LdSplice(,) As Single
-    Public r() As Double
 
     Public Sub Convert_30_Data(ByVal Br_30 As V_Slab_30_Data)
         Br.job = Br_30.job

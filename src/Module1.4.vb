@@ -134,7 +134,7 @@ Partial Module Module1
             Next
 
             For j = 1 To Br.nspans + 1
-                RuFactor = LoadFactor(SV(k).strength)
+                RuFactor = get_LoadFactor(SV(k).strength)
                 SVRmax(k, j) = 1.33 * RMax(j) + DynL * RDmax(j)
                 SVRmin(k, j) = 1.33 * RMin(j) + DynL * RDmin(j)
                 If SVRmax(k, j) > SVRmaxSum(j) Then SVRmaxSum(j) = SVRmax(k, j)
@@ -199,7 +199,7 @@ Partial Module Module1
         ' 0.8 / 40 = 0.01.
         ISRailFactor = (1 - Br.RailBar / 100) * (2 * Br.rail / 1000) / Br.Bwidth
         ISFWS = Br.fws / 1000
-        ISSVLF = LoadFactor(Br.ISLF)
+        ISSVLF = get_LoadFactor(Br.ISLF)
         For j = 1 To Br.nspans
             For i = 0 To 14
 
@@ -286,7 +286,7 @@ Partial Module Module1
                 ' get no vehicle term here.
                 If Br.DE_SV = True Then
                     For k = 1 To Br.SVnum
-                        ISTruckLoadFactor = LoadFactor(SV(k).strength)
+                        ISTruckLoadFactor = get_LoadFactor(SV(k).strength)
                         If ISTruckLoadFactor * SVLoading(k, j, i).vmin < V1min Then V1min = ISTruckLoadFactor * SVLoading(k, j, i).vmin
                         If ISTruckLoadFactor * SVLoading(k, j, i).vmax > V1max Then V1max = ISTruckLoadFactor * SVLoading(k, j, i).vmax
                         If ISTruckLoadFactor * SVLoading(k, j, i).mneg < M1neg Then M1neg = ISTruckLoadFactor * SVLoading(k, j, i).mneg
@@ -321,7 +321,7 @@ Partial Module Module1
         ' Wearing surface on the edge covers only edgetrib of the strip width.
         ESFWS = Br.fws / 1000 * edgetrib / ES_Width
 
-        ESSVLF = LoadFactor(Br.ESLF)
+        ESSVLF = get_LoadFactor(Br.ESLF)
         For j = 1 To Br.nspans
             For i = 0 To 14
                 If j = 2 Then
@@ -407,7 +407,7 @@ Partial Module Module1
 
                     If Br.DE_SV = True Then
                         For k = 1 To Br.SVnum
-                            ESTruckLoadFactor = LoadFactor(SV(k).strength)
+                            ESTruckLoadFactor = get_LoadFactor(SV(k).strength)
                             If ESTruckLoadFactor * EdgeSV(k, j, i).vmin < V1min Then V1min = ESTruckLoadFactor * EdgeSV(k, j, i).vmin
                             If ESTruckLoadFactor * EdgeSV(k, j, i).vmax > V1max Then V1max = ESTruckLoadFactor * EdgeSV(k, j, i).vmax
                             If ESTruckLoadFactor * EdgeSV(k, j, i).mneg < M1neg Then M1neg = ESTruckLoadFactor * EdgeSV(k, j, i).mneg

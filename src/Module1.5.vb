@@ -46,7 +46,7 @@ Partial Module Module1
                 End If
                 'special line
                 If Br.LR_ISLine = True Then
-                    LF = LoadFactor(Br.ISLF)
+                    LF = get_LoadFactor(Br.ISLF)
                     ' With full load, the full-span moment mfull is used for both signs. Otherwise
                     ' mpos and mneg are used.
                     If Br.ISFullLoad = True Then
@@ -84,7 +84,7 @@ Partial Module Module1
                 LR_I(2, n, j).MLneg = 1000 * LF * HL93(n, j).mneg / IS_Width
                 If Br.LR_SV = True Then
                     For i = 3 To Br.SVnum + 2
-                        LF = LoadFactor(SV(i - 2).strength)
+                        LF = get_LoadFactor(SV(i - 2).strength)
                         LR_I(i, n, j).MLpos = 1000 * LF * SVLoading(i - 2, n, j).mpos / IS_Width
                         LR_I(i, n, j).MLneg = 1000 * LF * SVLoading(i - 2, n, j).mneg / IS_Width
                     Next i
@@ -145,7 +145,7 @@ Partial Module Module1
                 End If
                 'special line
                 If Br.LR_ESLine = True Then
-                    LF = LoadFactor(Br.ESLF)
+                    LF = get_LoadFactor(Br.ESLF)
                     If Br.ESFullLoad = True Then
                         For i = 1 To Br.SVnum + 2
                             LR_E(i, n, j).MSplPos = LF * Br.ESLineLoad * Dist(n, j).mfull
@@ -190,7 +190,7 @@ Partial Module Module1
                 LR_E(2, n, j).MLneg = 1000 * LF * EdgeSTD(n, j).mneg / ES_Width
                 If Br.LR_SV = True Then
                     For i = 3 To Br.SVnum + 2
-                        LF = LoadFactor(SV(i - 2).strength)
+                        LF = get_LoadFactor(SV(i - 2).strength)
                         LR_E(i, n, j).MLpos = 1000 * LF * EdgeSV(i - 2, n, j).mpos / ES_Width
                         LR_E(i, n, j).MLneg = 1000 * LF * EdgeSV(i - 2, n, j).mneg / ES_Width
                     Next i
