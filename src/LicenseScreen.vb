@@ -1,6 +1,6 @@
 Public Class LicenseScreen
 
-    Private Sub CancelLicense_Click(sender As Object, e As EventArgs) Handles Cancel.Click
+    Friend Sub CancelLicense_Click(sender As Object, e As EventArgs) Handles Cancel.Click
 
         My.Settings.KeyCode = ""
         My.Settings.UserName = "DEMONSTRATION MODE - NOT LICENSED FOR USE"
@@ -39,7 +39,7 @@ Public Class LicenseScreen
 
     End Sub
 
-    Private Sub LicenseButton_Click(sender As Object, e As EventArgs) Handles LicenseButton.Click
+    Friend Sub LicenseButton_Click(sender As Object, e As EventArgs) Handles LicenseButton.Click
 
         Dim multfactor As String
         Dim checksum As Long

@@ -733,8 +733,8 @@ Partial Module Module1
 
         For i = 4 To 11
             Br.LdTop(i) = LdSplice(i, 0)
-            Br.LdBottom(i) = LdSplice(i, 1)
-            Br.SpliceTop(i) = LdSplice(i, 2)
+            Br.SpliceTop(i) = LdSplice(i, 1)
+            Br.LdBottom(i) = LdSplice(i, 2)
             Br.SpliceBottom(i) = LdSplice(i, 3)
         Next
 
@@ -748,7 +748,7 @@ Partial Module Module1
         Br.DE_NoESVehicle = My.Settings.DE_NoESVehicle
         Br.DE_Fatigue = My.Settings.DE_Fatigue
         Br.LR_HL93 = My.Settings.LR_HL93
-        Br.LR_rFactor = My.Settings.Use_rfactor
+        Br.LR_rFactor = My.Settings.LR_rFactor
         Br.LR_SV = My.Settings.LR_SV
         Br.LR_ISLine = My.Settings.LR_ISLine
         Br.LR_ESLine = My.Settings.LR_ESLine

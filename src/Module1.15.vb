@@ -65,8 +65,8 @@ Partial Module Module1
         Br.BotSpliceA = My.Settings.BotSpliceA
         For i = 4 To 11
             Br.LdTop(i) = LdSplice(i, 0)
-            Br.LdBottom(i) = LdSplice(i, 1)
-            Br.SpliceTop(i) = LdSplice(i, 2)
+            Br.SpliceTop(i) = LdSplice(i, 1)
+            Br.LdBottom(i) = LdSplice(i, 2)
             Br.SpliceBottom(i) = LdSplice(i, 3)
         Next
 
@@ -211,8 +211,8 @@ Partial Module Module1
         Br.BotSpliceA = My.Settings.BotSpliceA
         For i = 4 To 11
             Br.LdTop(i) = LdSplice(i, 0)
-            Br.LdBottom(i) = LdSplice(i, 1)
-            Br.SpliceTop(i) = LdSplice(i, 2)
+            Br.SpliceTop(i) = LdSplice(i, 1)
+            Br.LdBottom(i) = LdSplice(i, 2)
             Br.SpliceBottom(i) = LdSplice(i, 3)
         Next
 
@@ -435,5 +435,120 @@ Partial Module Module1
         Return 1
 
     End Function
+
+    ''' <summary>
+    ''' Reads the stored default development and splice table (the format DVDevelopment writes:
+    ''' bar sizes 4 to 11, each with Top Ld, Top Splice, Bottom Ld and Bottom Splice, every value
+    ''' followed by Chr(1)) into LdSplice.
+    ''' </summary>
+    Public Sub ReadLdSpliceTable()
+        Dim cells() As String = Split(My.Settings.LdSpliceTable, Chr(1))
+        For i = 4 To 11
+            For j = 1 To 4
+                Dim k As Integer = (i - 4) * 4 + j - 1
+                If k < cells.Length Then LdSplice(i, j - 1) = Val(cells(k)) Else LdSplice(i, j - 1) = 0
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A new project from the stored default values: every field a DV form edits takes its
+    ''' setting, the supports take DVSubstr's, and there are no special vehicles.
+    ''' </summary>
+    Public Sub NewVSlab()
+        Br = New V_Slab_5_Data
+        Br.job = ""
+        Br.nspans = 1
+        Br.curspan = 1
+        Br.curhaunch = 2
+        Br.slabtype = 1
+        Br.SVnum = 0
+        Br.IsFirstPass = True
+        Br.ISTSpa = 6
+        Br.ISBspa = 6
+        Br.ESTSpa = 6
+        Br.ESBspa = 6
+
+        Br.Bwidth = My.Settings.Bwidth
+        Br.Rwidth = My.Settings.Rwidth
+        Br.NL = CSng(My.Settings.NL)
+        Br.skew = My.Settings.Skew
+        Br.ucc = My.Settings.ucc
+        Br.lcc = My.Settings.lcc
+        Br.twd = My.Settings.twd
+        Br.TExposureFactor = My.Settings.TExposureFactor
+        Br.BExposureFactor = My.Settings.BExposureFactor
+
+        Br.Fy = My.Settings.Fy
+        Br.EpoxyTop = My.Settings.TopEpoxy
+        Br.EpoxyBottom = My.Settings.BottomEpoxy
+        Br.Cuwt = My.Settings.ConcUnitWt
+        Br.Fc = My.Settings.Fc
+        Br.EDO = My.Settings.Edo
+        Br.Eds = My.Settings.Eds
+        Br.ELO = My.Settings.Elo
+        Br.Els = My.Settings.Els
+
+        Br.UserDevelopment = My.Settings.UserDevelopment
+        Br.LdBarEnd = My.Settings.LdBarEnd
+        Br.TopSpliceA = My.Settings.TopSpliceA
+        Br.BotSpliceA = My.Settings.BotSpliceA
+        ReadLdSpliceTable()
+        For i = 4 To 11
+            Br.LdTop(i) = LdSplice(i, 0)
+            Br.SpliceTop(i) = LdSplice(i, 1)
+            Br.LdBottom(i) = LdSplice(i, 2)
+            Br.SpliceBottom(i) = LdSplice(i, 3)
+        Next
+
+        Br.rail = My.Settings.Rail
+        Br.RailBar = My.Settings.RailBar
+        Br.fws = My.Settings.fws
+        Br.ISLineLoad = My.Settings.ISLine
+        Br.ISLF = My.Settings.ISLF
+        Br.ISFullLoad = My.Settings.ISFull
+        Br.ISUseCalcW = My.Settings.UseCalcIS
+        Br.ISUserWidth = My.Settings.UserISW
+        Br.ESLineLoad = My.Settings.ESLine
+        Br.ESLF = My.Settings.ESLF
+        Br.ESFullLoad = My.Settings.ESFull
+        Br.ESUseCalcW = My.Settings.UseCalcES
+        Br.ESUserWidth = My.Settings.UserESW
+        Br.ESDL = My.Settings.ESDead
+
+        Br.DE_HL93 = My.Settings.DE_HL93
+        Br.DE_rFactor = My.Settings.Use_rfactor
+        Br.DE_SV = My.Settings.DE_SV
+        Br.DE_ISLine = My.Settings.DE_ISLine
+        Br.DE_ESLine = My.Settings.DE_ESLine
+        Br.DE_ESDeadLine = My.Settings.DE_ESDeadLine
+        Br.DE_NoESVehicle = My.Settings.DE_NoESVehicle
+        Br.DE_Fatigue = My.Settings.DE_Fatigue
+        Br.LR_HL93 = My.Settings.LR_HL93
+        Br.LR_rFactor = My.Settings.LR_rFactor
+        Br.LR_SV = My.Settings.LR_SV
+        Br.LR_ISLine = My.Settings.LR_ISLine
+        Br.LR_ESLine = My.Settings.LR_ESLine
+        Br.LR_ESDeadLine = My.Settings.LR_ESDeadLine
+        Br.LR_NoESVehicle = My.Settings.LR_NoESVehicle
+        Br.LR_Fatigue = My.Settings.LR_Fatigue
+        Br.LR_FWS = My.Settings.LR_FWS
+        Br.LR_PhiCPhis = My.Settings.LR_PhicPhis
+
+        ' Every support a project can have (nspans up to 9) starts from DVSubstr's values.
+        For i = 1 To 10
+            Support(i) = New CapData
+            Support(i).IsCap = My.Settings.IsCapType
+            Support(i).UseDynamic = My.Settings.UsePileDynamic
+            Support(i).Bpos = My.Settings.TopWidth
+            Support(i).Bneg = My.Settings.BottomWidth
+            Support(i).Tcentroid = My.Settings.TopCentroid
+            Support(i).Bcentroid = My.Settings.BotCentroid
+            Support(i).CapDrop = My.Settings.CapDrop
+            Support(i).PavementDL = My.Settings.PavementDL
+            Support(i).MinOH = My.Settings.MinOH
+        Next
+        SaveFile = ""
+    End Sub
 
 End Module

@@ -55,8 +55,11 @@ Partial Module Module1
                     BrV2 = Formatter.Deserialize(fs)
                     Convert_20_Data(BrV2)   'Convert from version 2 to version 5
 
-                    'Bug plugged in version 5.0.0 might come in .vslab file.
-                    If TempSV(i).strength = 1 Then DB(i).strength = 0 Else DB(i).strength = 8
+                    'Version 2 strengths are converted as OpenVSlab does.
+                    For i = 1 To Br.SVnum
+                        TempSV(i) = Formatter.Deserialize(fs)
+                        If TempSV(i).strength = 1 Then TempSV(i).strength = 0 Else TempSV(i).strength = 8
+                    Next
 
                 ElseIf maj = 3 And min = 0 Then
                     BrV3 = Formatter.Deserialize(fs)
