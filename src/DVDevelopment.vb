@@ -32,8 +32,11 @@ Public Class DVDevelopment
             BotSpliceClassA.Checked = False
         End If
 
-        ' Bar sizes 4 to 11 fill grid rows 0 to 7, so the grid must already hold eight rows.
-        ' LdSplice columns 0 to 3 go into cells 1 to 4, after the bar size cell.
+        ' Bar sizes 4 to 11 fill grid rows 0 to 7; the designer defines the columns only, so the
+        ' rows are added here. LdSplice columns 0 to 3 go into cells 1 to 4, after the bar size cell.
+        For i = 4 To 11
+            LdSpliceTable.Rows.Add("#" & i)
+        Next
         For i = 4 To 11
             LdSpliceTable.Rows(i - 4).Cells(1).Value = LdSplice(i, 0).ToString
             LdSpliceTable.Rows(i - 4).Cells(2).Value = LdSplice(i, 1).ToString

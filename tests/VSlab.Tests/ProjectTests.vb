@@ -80,6 +80,8 @@ Public Class ProjectTests
         old.l(1) = 30
         WriteProject(path, 4, old, 2)
         V_Slab.My.Settings.LdSpliceTable = table
+        ' A calculated table would be worked out again when the project is shown.
+        V_Slab.My.Settings.UserDevelopment = True
         Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
         f.Show()
         Try
@@ -93,6 +95,7 @@ Public Class ProjectTests
         Finally
             f.Close()
             V_Slab.My.Settings.LdSpliceTable = ""
+            V_Slab.My.Settings.UserDevelopment = False
             File.Delete(path)
         End Try
     End Sub
