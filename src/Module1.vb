@@ -538,4 +538,247 @@ Partial Module Module1
         Next a
     End Sub
 
+    ''' <summary>
+    ''' True while the analysis results match the project. RunAnalysis sets it; every data edit
+    ''' that sets IsProjectChanged = True must also set it False, and so must New and Open.
+    ''' </summary>
+    Public IsAnalysisCurrent As Boolean
+    Private ef(150, 4) As Double, dv(161) As Double
+
+    ''' <summary>
+    ''' Solves the model of structuremodel for a unit downward load: 1 kip at node k (0 for none)
+    ''' or 1 k/ft on member lm (0 for none). ef(m, 1..4) then holds member m's end forces in the
+    ''' order of memgk (up and counterclockwise positive, fixed-end forces of lm included) and
+    ''' dv(node) the node's upward displacement (E = 1, I = d^3/144).
+    ''' </summary>
+    Private Sub loadsolve(ByVal k As Integer, ByVal lm As Integer)
+        Dim e, m As Integer, d As Single, fe As New FEF
+
+        ' bandsol destroys strgk, so it is built again for every load.
+        findstgk()
+        For e = 1 To nd
+            rmod(e) = 0
+        Next e
+        If k > 0 Then
+            If dof(k, 1) > 0 Then rmod(dof(k, 1)) = -1
+        End If
+        If lm > 0 Then
+            ' The fixed-end forces of the load, reversed onto the nodes. find_FEF gives their
+            ' sizes; both end moments hog.
+            fe = find_FEF(lm)
+            If nc(lm, 1) > 0 Then rmod(nc(lm, 1)) = rmod(nc(lm, 1)) - fe.v1
+            If nc(lm, 2) > 0 Then rmod(nc(lm, 2)) = rmod(nc(lm, 2)) - fe.m1
+            If nc(lm, 3) > 0 Then rmod(nc(lm, 3)) = rmod(nc(lm, 3)) - fe.v2
+            If nc(lm, 4) > 0 Then rmod(nc(lm, 4)) = rmod(nc(lm, 4)) + fe.m2
+        End If
+        bandsol()
+        For m = 1 To nm
+            localf(m, d)
+            For e = 1 To 4
+                ef(m, e) = r(e)
+            Next e
+            dv(mem(m).ni) = d
+        Next m
+        ' The last node is the end support.
+        dv(mem(nm).nj) = 0
+        If lm > 0 Then
+            ef(lm, 1) = ef(lm, 1) + fe.v1 : ef(lm, 2) = ef(lm, 2) + fe.m1
+            ef(lm, 3) = ef(lm, 3) + fe.v2 : ef(lm, 4) = ef(lm, 4) - fe.m2
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Moment at point c of span A from ef, positive for tension at the bottom face. Point c is
+    ''' node (A-1)*14+c+1, the start of member (A-1)*14+c+1 and the end of member (A-1)*14+c.
+    ''' </summary>
+    Private Function secm(ByVal A As Integer, ByVal c As Integer) As Single
+        If c < 14 Then Return -ef((A - 1) * 14 + c + 1, 2) Else Return ef(A * 14, 4)
+    End Function
+
+    ''' <summary>
+    ''' Shear just left (secvl) or right (secvr) of point c of span A, positive when the part left
+    ''' of the section is pushed up. There is none left of point 0 or right of point 14.
+    ''' </summary>
+    Private Function secvl(ByVal A As Integer, ByVal c As Integer) As Single
+        If c > 0 Then Return -ef((A - 1) * 14 + c, 3) Else Return 0
+    End Function
+
+    Private Function secvr(ByVal A As Integer, ByVal c As Integer) As Single
+        If c < 14 Then Return ef((A - 1) * 14 + c + 1, 1) Else Return 0
+    End Function
+
+    ''' <summary>
+    ''' Upward reaction of support s (node (s-1)*14+1) from the member end forces in ef.
+    ''' </summary>
+    Private Function secr(ByVal s As Integer) As Single
+        Dim rs As Single
+        rs = 0
+        If s <= Br.nspans Then rs = ef((s - 1) * 14 + 1, 1)
+        If s > 1 Then rs = rs + ef((s - 1) * 14, 3)
+        Return rs
+    End Function
+
+    ''' <summary>
+    ''' Influence lines of the model of structuremodel. A 1 kip load at point b of span f gives
+    ''' IL(A, c, f, b) at point c of span A and IR(support, f, b); 1 k/ft on member m gives ILD(A,
+    ''' c, m) and IRD(support, m). Moments are k-ft, positive for tension at the bottom; shears
+    ''' kips, positive when the part left of the section is pushed up (ILD.v is the shear inside
+    ''' span A: right of point c, left of point 14); reactions kips, positive up; dfl and d the
+    ''' upward displacement for E = 1, which FindDeflection turns into inches by 12 / (E * width).
+    ''' </summary>
+    Sub findinfluence()
+        Dim f, b, A, c, s, m, k As Integer
+
+        For f = 1 To Br.nspans
+            For b = 0 To 14
+                k = (f - 1) * 14 + b + 1
+                loadsolve(k, 0)
+                For A = 1 To Br.nspans
+                    For c = 0 To 14
+                        IL(A, c, f, b).m = secm(A, c)
+                        IL(A, c, f, b).vl = secvl(A, c)
+                        IL(A, c, f, b).vr = secvr(A, c)
+                        IL(A, c, f, b).dfl = dv((A - 1) * 14 + c + 1)
+                    Next c
+                Next A
+                For s = 1 To Br.nspans + 1
+                    IR(s, f, b) = secr(s)
+                    ' A load standing on a support goes into it directly.
+                    If k = (s - 1) * 14 + 1 Then IR(s, f, b) = IR(s, f, b) + 1
+                Next s
+            Next b
+        Next f
+        For m = 1 To nm
+            loadsolve(0, m)
+            For A = 1 To Br.nspans
+                For c = 0 To 14
+                    ILD(A, c, m).m = secm(A, c)
+                    If c < 14 Then ILD(A, c, m).v = secvr(A, c) Else ILD(A, c, m).v = secvl(A, c)
+                    ILD(A, c, m).d = dv((A - 1) * 14 + c + 1)
+                Next c
+            Next A
+            For s = 1 To Br.nspans + 1
+                IRD(s, m) = secr(s)
+            Next s
+        Next m
+    End Sub
+
+    ''' <summary>
+    ''' Mean depth (in) of member m by Simpson's rule, exact for straight and parabolic haunches.
+    ''' </summary>
+    Function memberdepth(ByVal m As Integer) As Single
+        Dim hm As Single
+        hm = (mem(m).h1 + mem(m).h2) / 2
+        If mem(m).type = 3 Then hm = paradepth(mem(m).x1 + mem(m).l / 2, mem(m).support, 1)
+        If mem(m).type = 4 Then hm = paradepth(mem(m).x1 + mem(m).l / 2, mem(m).support, 0)
+        Return (mem(m).h1 + 4 * hm + mem(m).h2) / 6
+    End Function
+
+    ''' <summary>
+    ''' Lane and dead loads from ILD and IRD, per foot of lane or of slab width. Dist holds the
+    ''' effects of 1 k/ft along the bridge: mfull and vfull on every member, mpos and vmax on the
+    ''' members that raise the effect, mneg, vmin and dflneg on those that lower it; RDfull, RDmax
+    ''' and RDmin the same for the reactions. DeadM (k-ft/ft), DeadV and RDead (k/ft) are the
+    ''' slab's own weight, Cuwt (kcf) times depth; their readers add the rails and wearing surface
+    ''' through Dist.mfull, vfull and RDfull. DeadDfl is for the interior strip's whole service
+    ''' dead load (slab, rails and wearing surface as in FindDesignLoading), for FindDeflection.
+    ''' </summary>
+    Sub finddeadload()
+        Dim A, c, m, s As Integer
+        Dim t, wd As Single
+        Dim wm(150) As Single
+
+        For m = 1 To nm
+            wm(m) = Br.Cuwt * memberdepth(m) / 12
+        Next m
+        wd = (1 - Br.RailBar / 100) * (2 * Br.rail / 1000) / Br.Bwidth + Br.fws / 1000
+        For A = 1 To Br.nspans
+            For c = 0 To 14
+                Dist(A, c).mpos = 0 : Dist(A, c).mneg = 0 : Dist(A, c).mfull = 0
+                Dist(A, c).vmax = 0 : Dist(A, c).vmin = 0 : Dist(A, c).vfull = 0
+                Dist(A, c).dflneg = 0
+                DeadM(A, c) = 0 : DeadV(A, c) = 0 : DeadDfl(A, c) = 0
+                For m = 1 To nm
+                    t = ILD(A, c, m).m
+                    Dist(A, c).mfull = Dist(A, c).mfull + t
+                    If t > 0 Then Dist(A, c).mpos = Dist(A, c).mpos + t Else Dist(A, c).mneg = Dist(A, c).mneg + t
+                    DeadM(A, c) = DeadM(A, c) + wm(m) * t
+                    t = ILD(A, c, m).v
+                    Dist(A, c).vfull = Dist(A, c).vfull + t
+                    If t > 0 Then Dist(A, c).vmax = Dist(A, c).vmax + t Else Dist(A, c).vmin = Dist(A, c).vmin + t
+                    DeadV(A, c) = DeadV(A, c) + wm(m) * t
+                    t = ILD(A, c, m).d
+                    If t < 0 Then Dist(A, c).dflneg = Dist(A, c).dflneg + t
+                    DeadDfl(A, c) = DeadDfl(A, c) + (wm(m) + wd) * t
+                Next m
+            Next c
+        Next A
+        For s = 1 To Br.nspans + 1
+            RDfull(s) = 0 : RDmax(s) = 0 : RDmin(s) = 0 : RDead(s) = 0
+            For m = 1 To nm
+                t = IRD(s, m)
+                RDfull(s) = RDfull(s) + t
+                If t > 0 Then RDmax(s) = RDmax(s) + t Else RDmin(s) = RDmin(s) + t
+                RDead(s) = RDead(s) + wm(m) * t
+            Next m
+        Next s
+    End Sub
+
+    ''' <summary>
+    ''' The factor of DE_rfactor and LR_Rfactor, "Use Skew Correction Factor (Reduces Loading)":
+    ''' 1 unchecked, else the AASHTO LRFD skew reduction for moments in slab bridges, 1.05 - 0.25
+    ''' tan(skew), at most 1. A skew of 30 degrees gives 0.906.
+    ''' </summary>
+    Function skewfactor(ByVal UseFactor As Integer) As Single
+        Dim rf As Single
+        rf = 1
+        If UseFactor <> 0 Then
+            rf = 1.05 - 0.25 * Math.Tan(Br.skew * 3.14159 / 180)
+            If rf > 1 Then rf = 1
+        End If
+        Return rf
+    End Function
+
+    Private Sub ShowProgress(ByVal bar As ToolStripProgressBar, ByVal v As Integer)
+        If bar Is Nothing Then Exit Sub
+        bar.Value = v
+        bar.Owner.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' The analysis run: model, influence lines, lane and dead loads, HL-93 and special-vehicle
+    ''' envelopes, deflections, design and rating loads and the required steel of both strips.
+    ''' Returns "" when it ran (IsAnalysisCurrent is then True), else the message for the user.
+    ''' bar, when given, shows the progress.
+    ''' </summary>
+    Public Function RunAnalysis(Optional ByVal bar As ToolStripProgressBar = Nothing) As String
+        Dim n As Integer
+
+        IsAnalysisCurrent = False
+        If Br.nspans < 1 Then Return "The Bridge Must Have at Least One Span, Please Revise the Bridge Data"
+        For n = 1 To Br.nspans
+            If Br.l(n) <= 0 Then Return "Span " & n & " Length Must be Greater Than 0 Feet, Please Revise the Bridge Data"
+        Next n
+        ShowProgress(bar, 5)
+        structuremodel()
+        findinfluence()
+        finddeadload()
+        ShowProgress(bar, 20)
+        findHL93Loading()
+        ShowProgress(bar, 60)
+        FindSpecialVehicleLoading()
+        ShowProgress(bar, 80)
+        FindDeflection()
+        DErFactor = skewfactor(Br.DE_rFactor)
+        FindDesignLoading()
+        LRrFactor = skewfactor(Br.LR_rFactor)
+        FindRatingLoading()
+        ShowProgress(bar, 90)
+        If CalculateSteel() = 0 Then Return "The Interior Strip Steel Could Not Meet the Fatigue Limit, Please Revise the Slab Data"
+        If CalculateEdgeSteel() = 0 Then Return "The Exterior Strip Steel Could Not Meet the Fatigue Limit, Please Revise the Slab Data"
+        ShowProgress(bar, 100)
+        IsAnalysisCurrent = True
+        Return ""
+    End Function
+
 End Module

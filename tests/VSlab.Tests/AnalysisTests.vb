@@ -1,0 +1,143 @@
+Public Class AnalysisTests
+
+    ' A project as the New button makes it from the stored defaults, with flat slabs of depth h
+    ' (in) over the given spans (ft), no skew and no special vehicles.
+    Private Shared Sub NewProject(ByVal h As Single, ParamArray spans() As Double)
+        Dim s = V_Slab.My.MySettings.Default
+        Br = New V_Slab_5_Data
+        Br.nspans = spans.Length
+        For i = 1 To spans.Length
+            Br.l(i) = spans(i - 1) : Br.tslab(i) = h
+        Next
+        Br.slabtype = 1
+        Br.Bwidth = s.Bwidth : Br.Rwidth = s.Rwidth : Br.NL = Val(s.NL) : Br.skew = 0
+        Br.ucc = s.ucc : Br.lcc = s.lcc : Br.twd = s.twd
+        Br.Fy = s.Fy : Br.Fc = s.Fc : Br.Cuwt = s.ConcUnitWt
+        Br.EDO = s.Edo : Br.Eds = s.Eds : Br.ELO = s.Elo : Br.Els = s.Els
+        Br.rail = s.Rail : Br.RailBar = s.RailBar : Br.fws = s.fws
+        Br.ISLineLoad = s.ISLine : Br.ISLF = s.ISLF : Br.ISFullLoad = s.ISFull
+        Br.ISUseCalcW = s.UseCalcIS : Br.ISUserWidth = s.UserISW
+        Br.ESLineLoad = s.ESLine : Br.ESLF = s.ESLF : Br.ESFullLoad = s.ESFull
+        Br.ESUseCalcW = s.UseCalcES : Br.ESUserWidth = s.UserESW : Br.ESDL = s.ESDead
+        Br.DE_HL93 = s.DE_HL93 : Br.DE_SV = s.DE_SV : Br.DE_ISLine = s.DE_ISLine : Br.DE_ESLine = s.DE_ESLine
+        Br.DE_ESDeadLine = s.DE_ESDeadLine : Br.DE_NoESVehicle = s.DE_NoESVehicle : Br.DE_Fatigue = s.DE_Fatigue
+        Br.LR_HL93 = s.LR_HL93 : Br.LR_SV = s.LR_SV : Br.LR_ISLine = s.LR_ISLine : Br.LR_ESLine = s.LR_ESLine
+        Br.LR_ESDeadLine = s.LR_ESDeadLine : Br.LR_NoESVehicle = s.LR_NoESVehicle : Br.LR_Fatigue = s.LR_Fatigue
+        Br.LR_FWS = s.LR_FWS : Br.LR_PhiCPhis = s.LR_PhicPhis
+        Br.DE_rFactor = CInt(s.Use_rfactor) : Br.LR_rFactor = CInt(s.LR_rFactor)
+        Br.SVnum = 0
+        IsAnalysisCurrent = False
+    End Sub
+
+    <Fact>
+    Public Sub TwoSpanProjectIsAnalysedOnTheWayToReinforcingLayoutAndFollowsSpanLength()
+        Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
+        f.Show()
+        Try
+            NewProject(15, 30, 30)
+            f.TabControl1.SelectedIndex = 6
+            f.TabControl1.SelectedIndex = 7
+            Assert.Same(f.TabPage7, f.TabControl1.SelectedTab)
+            Assert.True(f.AnalysisJustRan)
+            Assert.True(IsAnalysisCurrent)
+            Assert.Equal(100, f.AnalysisBar.Value)
+            Dim mu = DE_I_LS(1, 6).Mupos, mneg = DE_I_LS(1, 14).Muneg, asp = DE_I(4, 1, 6).asp
+            Assert.True(mu > 0 And mneg < 0 And asp > AsTS(1) And DE_E(4, 2, 0).asn > AsTS(2))
+
+            ' Nothing changed: no second run.
+            f.TabControl1.SelectedIndex = 6
+            f.TabControl1.SelectedIndex = 7
+            Assert.False(f.AnalysisJustRan)
+
+            ' A longer first span, as a data edit leaves it.
+            f.TabControl1.SelectedIndex = 1
+            Br.l(1) = 40 : IsProjectChanged = True : IsAnalysisCurrent = False
+            f.TabControl1.SelectedIndex = 7
+            Assert.True(f.AnalysisJustRan)
+            Assert.True(DE_I_LS(1, 6).Mupos > 1.3 * mu And DE_I_LS(1, 14).Muneg < 1.3 * mneg)
+            Assert.True(DE_I(4, 1, 6).asp > asp)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SimpleSpanGivesWL2Over8HalfReactionsAndPL4()
+        NewProject(12, 28)
+        Assert.Equal("", RunAnalysis())
+        ' 1 k/ft over 28 ft: 98 k-ft at midspan, 14 k at each end, 5wL^4/384EI down (I = 12^3/144).
+        Assert.Equal(98, Dist(1, 7).mfull, 0.01)
+        Assert.Equal(98, Dist(1, 7).mpos, 0.01)
+        Assert.Equal(14, RDfull(1), 0.001)
+        Assert.Equal(14, RDfull(2), 0.001)
+        Assert.Equal(-5 * 28 ^ 4 / (384 * 12), Dist(1, 7).dflneg, 0.1)
+        ' Slab weight Cuwt x 1 ft: Cuwt x 98 k-ft per foot of width; 1 kip at midspan: PL/4.
+        Assert.Equal(Br.Cuwt * 98, DeadM(1, 7), 0.001)
+        Assert.Equal(Br.Cuwt * 14, RDead(1), 0.001)
+        Assert.Equal(7, IL(1, 7, 1, 7).m, 0.001)
+        Assert.Equal(0.5, IL(1, 7, 1, 7).vl, 0.0001)
+        Assert.Equal(-0.5, IL(1, 7, 1, 7).vr, 0.0001)
+        Assert.Equal(0.5, IR(2, 1, 7), 0.0001)
+    End Sub
+
+    <Fact>
+    Public Sub TwoEqualSpansGiveMinusWL2Over8AtThePier()
+        NewProject(15, 30, 30)
+        Assert.Equal("", RunAnalysis())
+        ' Full 1 k/ft: -wL^2/8 = -112.5 over the pier, reactions 3wL/8 and 10wL/8.
+        Assert.Equal(-112.5, Dist(1, 14).mfull, 0.01)
+        Assert.Equal(-112.5, Dist(2, 0).mneg, 0.01)
+        Assert.Equal(11.25, RDfull(1), 0.001)
+        Assert.Equal(37.5, RDfull(2), 0.001)
+        ' One span loaded: 3wL^2/32 at its midspan, -wL^2/32 from the other span.
+        Assert.Equal(84.375, Dist(1, 7).mpos, 0.01)
+        Assert.Equal(-28.125, Dist(1, 7).mneg, 0.01)
+        ' 1 kip at the middle of span 1: -3PL/32 over the pier.
+        Assert.Equal(-2.8125, IL(1, 14, 1, 7).m, 0.001)
+        Assert.Equal(-2.8125, IL(2, 0, 1, 7).m, 0.001)
+    End Sub
+
+    <Fact>
+    Public Sub SkewCorrectionReducesTheDesignMoment()
+        NewProject(15, 30, 30)
+        Br.skew = 30
+        Br.DE_rFactor = 0 : Br.LR_rFactor = 0
+        Assert.Equal("", RunAnalysis())
+        Dim m0 = DE_I_LS(1, 6).Mupos
+        Br.DE_rFactor = -1
+        Assert.Equal("", RunAnalysis())
+        ' 1.05 - 0.25 tan 30 = 0.9057
+        Assert.Equal(0.9057, DE_I_LS(1, 6).Mupos / m0, 0.001)
+        Assert.Equal(1, LRrFactor)
+        Br.skew = 0
+        Assert.Equal("", RunAnalysis())
+        Assert.Equal(m0, DE_I_LS(1, 6).Mupos, 1.0)
+    End Sub
+
+    <Fact>
+    Public Sub SpanOfNoLengthIsToldInsteadOfRun()
+        Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
+        Dim shown As String = ""
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each w As Form In Application.OpenForms
+                                   If w.Text = "Analysis Warning" Then shown = w.Text : w.Close() : t.Stop() : Exit For
+                               Next
+                           End Sub
+        f.Show()
+        Try
+            NewProject(15, 30, 0)
+            Assert.Equal("Span 2 Length Must be Greater Than 0 Feet, Please Revise the Bridge Data", RunAnalysis())
+            f.TabControl1.SelectedIndex = 1
+            t.Start()
+            f.TabControl1.SelectedIndex = 7
+            Assert.Same(f.TabPage1, f.TabControl1.SelectedTab)
+            Assert.False(IsAnalysisCurrent)
+            Assert.Equal("Analysis Warning", shown)
+        Finally
+            t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+
+End Class
