@@ -101,6 +101,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub ProjectOpened()
         IsProjectChanged = False
+        IsAnalysisCurrent = False
         SaveToolStripButton.Enabled = True
         ShowProject()
     End Sub
@@ -110,6 +111,7 @@ Public Class MainForm
     ''' </summary>
     Friend Sub ProjectChanged()
         IsProjectChanged = True
+        IsAnalysisCurrent = False
     End Sub
 
     ''' <summary>
