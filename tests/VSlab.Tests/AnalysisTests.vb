@@ -3,29 +3,12 @@ Public Class AnalysisTests
     ' A project as the New button makes it from the stored defaults, with flat slabs of depth h
     ' (in) over the given spans (ft), no skew and no special vehicles.
     Private Shared Sub NewProject(ByVal h As Single, ParamArray spans() As Double)
-        Dim s = V_Slab.My.MySettings.Default
-        Br = New V_Slab_5_Data
+        NewVSlab()
         Br.nspans = spans.Length
         For i = 1 To spans.Length
             Br.l(i) = spans(i - 1) : Br.tslab(i) = h
         Next
-        Br.slabtype = 1
-        Br.Bwidth = s.Bwidth : Br.Rwidth = s.Rwidth : Br.NL = Val(s.NL) : Br.skew = 0
-        Br.ucc = s.ucc : Br.lcc = s.lcc : Br.twd = s.twd
-        Br.Fy = s.Fy : Br.Fc = s.Fc : Br.Cuwt = s.ConcUnitWt
-        Br.EDO = s.Edo : Br.Eds = s.Eds : Br.ELO = s.Elo : Br.Els = s.Els
-        Br.rail = s.Rail : Br.RailBar = s.RailBar : Br.fws = s.fws
-        Br.ISLineLoad = s.ISLine : Br.ISLF = s.ISLF : Br.ISFullLoad = s.ISFull
-        Br.ISUseCalcW = s.UseCalcIS : Br.ISUserWidth = s.UserISW
-        Br.ESLineLoad = s.ESLine : Br.ESLF = s.ESLF : Br.ESFullLoad = s.ESFull
-        Br.ESUseCalcW = s.UseCalcES : Br.ESUserWidth = s.UserESW : Br.ESDL = s.ESDead
-        Br.DE_HL93 = s.DE_HL93 : Br.DE_SV = s.DE_SV : Br.DE_ISLine = s.DE_ISLine : Br.DE_ESLine = s.DE_ESLine
-        Br.DE_ESDeadLine = s.DE_ESDeadLine : Br.DE_NoESVehicle = s.DE_NoESVehicle : Br.DE_Fatigue = s.DE_Fatigue
-        Br.LR_HL93 = s.LR_HL93 : Br.LR_SV = s.LR_SV : Br.LR_ISLine = s.LR_ISLine : Br.LR_ESLine = s.LR_ESLine
-        Br.LR_ESDeadLine = s.LR_ESDeadLine : Br.LR_NoESVehicle = s.LR_NoESVehicle : Br.LR_Fatigue = s.LR_Fatigue
-        Br.LR_FWS = s.LR_FWS : Br.LR_PhiCPhis = s.LR_PhicPhis
-        Br.DE_rFactor = CInt(s.Use_rfactor) : Br.LR_rFactor = CInt(s.LR_rFactor)
-        Br.SVnum = 0
+        Br.skew = 0
         IsAnalysisCurrent = False
     End Sub
 
