@@ -385,8 +385,7 @@ Partial Module Module1
                         TopLastSegmentSC_I(i, ISTSCP(i, nISTSCP(i)).AsR, Br.ISTBspliceR2(i).X2, Br.ISTBspliceR1(i).X2, Br.ISTBspliceR1(i).Bar, Br.ISTBcut(i).Bar)
                     Else
                         TopSegmentSC_I(i, Br.ISTBspliceR1(i).X1, 0, Br.ISTBMain(i).Bar, Br.ISTBcut(i).Bar)
-                        ' Without R2, the main bar is passed for both bars of the lap.
-                        TopSpliceSC_I(i, Br.ISTBMain(i).X2, Br.ISTBspliceR1(i).X1, Br.ISTBMain(i).Bar, Br.ISTBMain(i).Bar, Br.ISTBcut(i).Bar)
+                        TopSpliceSC_I(i, Br.ISTBMain(i).X2, Br.ISTBspliceR1(i).X1, Br.ISTBspliceR1(i).Bar, Br.ISTBMain(i).Bar, Br.ISTBcut(i).Bar)
                         TopLastSegmentSC_I(i, ISTSCP(i, nISTSCP(i)).AsR, Br.ISTBMain(i).X2, Br.ISTBspliceR1(i).X2, Br.ISTBspliceR1(i).Bar, Br.ISTBcut(i).Bar)
                     End If
                 Else

@@ -255,7 +255,7 @@ Partial Module Module1
                         TopLastSegmentSC_E(i, ESTSCP(i, nESTSCP(i)).AsR, Br.ESTBspliceR2(i).X2, Br.ESTBspliceR1(i).X2, Br.ESTBspliceR1(i).Bar, Br.ESTBcut(i).Bar)
                     Else
                         TopSegmentSC_E(i, Br.ESTBspliceR1(i).X1, 0, Br.ESTBMain(i).Bar, Br.ESTBcut(i).Bar)
-                        TopSpliceSC_E(i, Br.ESTBMain(i).X2, Br.ESTBspliceR1(i).X1, Br.ESTBMain(i).Bar, Br.ESTBMain(i).Bar, Br.ESTBcut(i).Bar)
+                        TopSpliceSC_E(i, Br.ESTBMain(i).X2, Br.ESTBspliceR1(i).X1, Br.ESTBspliceR1(i).Bar, Br.ESTBMain(i).Bar, Br.ESTBcut(i).Bar)
                         TopLastSegmentSC_E(i, ESTSCP(i, nESTSCP(i)).AsR, Br.ESTBMain(i).X2, Br.ESTBspliceR1(i).X2, Br.ESTBspliceR1(i).Bar, Br.ESTBcut(i).Bar)
                     End If
                 Else
