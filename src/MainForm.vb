@@ -118,6 +118,7 @@ Public Class MainForm
     ''' Every page shows the project's values.
     ''' </summary>
     Private Sub ShowProject()
+        ShowReinforcingLayout()
     End Sub
 
     Private Sub SaveToolStripButton_Click(sender As Object, e As EventArgs) Handles SaveToolStripButton.Click
@@ -213,6 +214,474 @@ Public Class MainForm
 #End Region
 
 #Region "Reinforcing layout"
+    ''' <summary>
+    ''' The largest bar the layouts use before they narrow the spacing (mb of ResetBottomBars_I).
+    ''' </summary>
+    Private Const LayoutMaxBar As Integer = 8
+    Private LayoutZoom As Single = 1
+    ''' <summary>
+    ''' The spans (SpanKey) the bars were laid out for: bars laid out for other spans are laid out
+    ''' again.
+    ''' </summary>
+    Private LayoutSpans As String
+
+    Private Sub ShowReinforcingLayout()
+        InteriorStripLayout = True
+        LayoutZoom = 1
+        LayoutSpans = SpanKey()
+    End Sub
+
+    Private Function SpanKey() As String
+        Return String.Join(",", Br.l.Take(Br.nspans + 1))
+    End Function
+
+    ''' <summary>
+    ''' On the Reinforcing Layout page after AnalysisRun_Selecting: a fresh analysis lays the bars
+    ''' out the first time (and when the spans changed), else keeps them, and checks them.
+    ''' </summary>
+    Private Sub ReinforcingLayout_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles TabControl1.Selected
+        If e.TabPageIndex <> 7 Then Exit Sub
+        If AnalysisJustRan Then
+            If Br.IsFirstPass Or LayoutSpans <> SpanKey() Then
+                Cursor = Cursors.WaitCursor
+                ResetBottomBars_I(LayoutMaxBar)
+                ResetBottomBars_E(LayoutMaxBar)
+                ResetTopBars(True, LayoutMaxBar)
+                ResetTopBars(False, LayoutMaxBar)
+                Cursor = Cursors.Default
+                Br.IsFirstPass = False
+                LayoutSpans = SpanKey()
+                IsProjectChanged = True
+            End If
+            CheckBars()
+        End If
+        ShowSpacing()
+        SetScroll()
+        IStripPic.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Section checks, then load rating, of both strips for the bars as they are.
+    ''' </summary>
+    Private Sub CheckBars()
+        For i = 1 To Br.nspans
+            SpanSegmentData_I(i)
+            SpanSegmentData_E(i)
+        Next
+        get_AsDist()
+        BottomSectionCheck_I()
+        TopSectionCheck_I()
+        BottomSectionCheck_E()
+        TopSectionCheck_E()
+        BottomRatingCheck_I()
+        TopRatingCheck_I()
+        BottomRatingCheck_E()
+        TopRatingCheck_E()
+    End Sub
+
+    ''' <summary>
+    ''' After every change of the bars: the checks run again and the picture is drawn again. The
+    ''' loads do not change with the bars, so the analysis stays current.
+    ''' </summary>
+    Private Sub BarsChanged()
+        CheckBars()
+        IsProjectChanged = True
+        ShowSpacing()
+        IStripPic.Invalidate()
+    End Sub
+
+    Private Function BarSpacing(ByVal top As Boolean) As Single
+        If top Then Return If(InteriorStripLayout, Br.ISTSpa, Br.ESTSpa)
+        Return If(InteriorStripLayout, Br.ISBspa, Br.ESBspa)
+    End Function
+
+    Private Sub ShowSpacing()
+        InteriorStrip.Checked = InteriorStripLayout
+        ExteriorStrip.Checked = Not InteriorStripLayout
+        TBarSpaButton.Text = "Top Bar Spacing = " & strs13(BarSpacing(True)) & """"
+        BBarSpaButton.Text = "Bottom Bar Spacing = " & strs13(BarSpacing(False)) & """"
+    End Sub
+
+    Private Sub Strip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InteriorStrip.Click, ExteriorStrip.Click
+        InteriorStripLayout = sender Is InteriorStrip
+        DesignDisplay.Visible = False
+        ShowSpacing()
+        IStripPic.Invalidate()
+    End Sub
+
+    Private Sub Zoom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomIn.Click, ZoomOut.Click
+        Dim f As Single = If(sender Is ZoomIn, 2, 0.5)
+        Dim v As Integer
+        If LayoutZoom * f < 1 Or LayoutZoom * f > 16 Then Exit Sub
+        ' The middle of the picture stays where it is.
+        v = CInt((IScroll.Value + IScroll.LargeChange / 2) * f - IScroll.LargeChange / 2)
+        LayoutZoom *= f
+        SetScroll()
+        IScroll.Value = Math.Max(0, Math.Min(v, IScroll.Maximum - IScroll.LargeChange + 1))
+        IStripPic.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' IScroll pans the zoomed bridge across the picture, less its 40 pixel margins.
+    ''' </summary>
+    Private Sub SetScroll()
+        Dim w As Integer = Math.Max(1, IStripPic.ClientSize.Width - 80)
+        IScroll.LargeChange = w
+        IScroll.Maximum = CInt(w * LayoutZoom) - 1
+        IScroll.Value = Math.Min(IScroll.Value, IScroll.Maximum - w + 1)
+    End Sub
+
+    Private Sub IStripPic_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles IStripPic.Resize
+        SetScroll()
+        IStripPic.Invalidate()
+    End Sub
+
+    Private Sub IScroll_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles IScroll.ValueChanged
+        IStripPic.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Feet from the left end of the bridge of point x of span i.
+    ''' </summary>
+    Private Function BridgeX(ByVal i As Integer, ByVal x As Single) As Single
+        For n = 1 To i - 1
+            x += Br.l(n)
+        Next
+        Return x
+    End Function
+
+    ''' <summary>
+    ''' The picture's x of a point bx feet from the left end of the bridge (Xsize pixels for the
+    ''' whole bridge, scrolled XLeft pixels).
+    ''' </summary>
+    Private Function SX(ByVal bx As Single) As Single
+        Return CSng(40 + bx * Xsize / bridgel - XLeft)
+    End Function
+
+    ''' <summary>
+    ''' The check points of the shown strip where the picture marks them: the top ones just above
+    ''' the slab (Ymin), the bottom ones just below it (Ymax); each with its span.
+    ''' </summary>
+    Private Function LayoutCheckPoints() As List(Of Tuple(Of PointF, Integer, SectionCheckPoint))
+        Dim pts As New List(Of Tuple(Of PointF, Integer, SectionCheckPoint))
+        Dim p(,) As SectionCheckPoint, n() As Integer
+        For t = 0 To 1
+            p = If(t = 0, If(InteriorStripLayout, ISTSCP, ESTSCP), If(InteriorStripLayout, ISBSCP, ESBSCP))
+            n = If(t = 0, If(InteriorStripLayout, nISTSCP, nESTSCP), If(InteriorStripLayout, nISBSCP, nESBSCP))
+            For i = 1 To Br.nspans
+                For j = 1 To n(i)
+                    pts.Add(Tuple.Create(New PointF(SX(BridgeX(i, p(i, j).X)), If(t = 0, Ymin - 8, Ymax + 8)), i, p(i, j)))
+                Next
+            Next
+        Next
+        Return pts
+    End Function
+
+    ''' <summary>
+    ''' Draws the shown strip: the slab profile from the section depths on its supports, the top
+    ''' bars above it and the bottom bars below it (main bars nearest, then splice bars, then cut
+    ''' bars), each with its size and the stations of its ends, and the check points (green where
+    ''' the provided steel and spacing suffice). Each bar keeps where it was drawn in AtX1, AtX2
+    ''' and AtY for the clicks.
+    ''' </summary>
+    Private Sub IStripPic_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles IStripPic.Paint
+        If Not IsAnalysisCurrent Or Br.nspans < 1 Or bridgel <= 0 Then Exit Sub
+        Dim g As Graphics = e.Graphics, f As New Font("Arial", 8)
+        Dim lane() As Integer = {20, 68, 20, 44, 20, 44}
+        Dim barPen() As Pen = {New Pen(Color.Blue, 2), New Pen(Color.DarkGreen, 2), New Pen(Color.Purple, 2)}
+        Dim b = StripBars(InteriorStripLayout)
+        Dim slab As New List(Of PointF), hmax As Single, s As String, ok As Boolean
+
+        Xsize = CInt((IStripPic.ClientSize.Width - 80) * LayoutZoom)
+        XLeft = IScroll.Value
+        For i = 1 To Br.nspans
+            For j = 0 To 14
+                hmax = Math.Max(hmax, SD(i, j).h)
+            Next
+        Next
+        Vscale = IStripPic.ClientSize.Height / 5 / hmax
+        Ymin = CInt((IStripPic.ClientSize.Height - hmax * Vscale) / 2)
+        Ymax = CInt(Ymin + hmax * Vscale)
+        g.DrawString(If(InteriorStripLayout, InteriorStrip.Text, ExteriorStrip.Text), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 8, 8)
+
+        For i = 1 To Br.nspans
+            For j = 0 To 14
+                slab.Add(New PointF(SX(BridgeX(i, SD(i, j).x)), Ymin + SD(i, j).h * Vscale))
+            Next
+            g.DrawString("Span " & i & " = " & strs12(Br.l(i)) & " Ft.", f, Brushes.Black, SX(BridgeX(i, Br.l(i) / 2)) - 35, Ymax + 90)
+        Next
+        g.FillPolygon(Brushes.Gainsboro, slab.Concat({New PointF(SX(bridgel), Ymin), New PointF(SX(0), Ymin)}).ToArray)
+        g.DrawPolygon(Pens.Black, slab.Concat({New PointF(SX(bridgel), Ymin), New PointF(SX(0), Ymin)}).ToArray)
+        For j = 0 To Br.nspans
+            Dim p = slab(Math.Min(15 * j, slab.Count - 1))
+            g.FillPolygon(Brushes.Black, {p, New PointF(p.X - 7, p.Y + 12), New PointF(p.X + 7, p.Y + 12)})
+        Next
+
+        For k = 0 To 11
+            For i = If(k < 6, 2, 1) To If(k < 6, Math.Max(2, Br.nspans), Br.nspans)
+                With b(k)(i)
+                    If .Bar > 0 Then
+                        ' A top bar's X1 lies on span i-1, and so does a left splice's X2.
+                        .AtX1 = SX(BridgeX(If(k < 4, i - 1, i), .X1))
+                        .AtX2 = SX(BridgeX(If(k = 2 Or k = 3, i - 1, i), .X2))
+                        .AtY = If(k < 6, Ymin - lane(k), Ymax + lane(k - 6))
+                        g.DrawLine(barPen(Math.Min(k Mod 6, 2)), .AtX1, .AtY, .AtX2, .AtY)
+                        g.DrawLine(barPen(Math.Min(k Mod 6, 2)), .AtX1, .AtY - 4, .AtX1, .AtY + 4)
+                        g.DrawLine(barPen(Math.Min(k Mod 6, 2)), .AtX2, .AtY - 4, .AtX2, .AtY + 4)
+                        g.DrawString("#" & .Bar, f, Brushes.Black, (.AtX1 + .AtX2) / 2 - 8, .AtY - 15)
+                        g.DrawString(strs12(.X1), f, Brushes.Black, .AtX1 + 2, .AtY + 1)
+                        s = strs12(.X2)
+                        g.DrawString(s, f, Brushes.Black, .AtX2 - g.MeasureString(s, f).Width - 2, .AtY + 1)
+                    End If
+                End With
+            Next
+        Next
+
+        ' A cut bar can end where the bars left just give the required area; 0.0001 sq. in. is
+        ' below the round-off of that equality.
+        For Each c In LayoutCheckPoints()
+            ok = c.Item3.AsP >= c.Item3.AsR - 0.0001 And (c.Item3.Smax <= 0 Or c.Item3.Sprov <= c.Item3.Smax)
+            g.FillEllipse(If(ok, Brushes.Green, Brushes.Red), c.Item1.X - 3, c.Item1.Y - 3, 6, 6)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' DesignDisplay shows the required and provided steel of the check point under the mouse.
+    ''' </summary>
+    Private Sub IStripPic_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles IStripPic.MouseMove
+        For Each c In LayoutCheckPoints()
+            If Math.Abs(e.X - c.Item1.X) <= 4 And Math.Abs(e.Y - c.Item1.Y) <= 6 Then
+                With c.Item3
+                    DesignDisplay.Text = "Span " & c.Item2 & " at " & strs12(.X) & " Ft." & vbCrLf &
+                        "As Required = " & strs12(.AsR) & " Sq. In." & vbCrLf & "As Provided = " & strs12(.AsP) & " Sq. In." &
+                        If(.Smax > 0, vbCrLf & "Bar Spacing = " & strs12(.Sprov) & " In., Max. = " & strs12(.Smax) & " In.", "")
+                End With
+                DesignDisplay.Location = New Point(Math.Max(0, Math.Min(e.X + 12, ISPanel.Width - DesignDisplay.Width)), e.Y + 12)
+                DesignDisplay.Visible = True
+                Exit Sub
+            End If
+        Next
+        DesignDisplay.Visible = False
+    End Sub
+
+    Private Sub IStripPic_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles IStripPic.MouseLeave
+        DesignDisplay.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' A click on a bar of the shown strip edits it: a main bar in Form9, a cut bar in Form1, a
+    ''' splice bar in Form5.
+    ''' </summary>
+    Friend Sub IStripPic_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles IStripPic.MouseClick
+        Dim b = StripBars(InteriorStripLayout)
+        For k = 0 To 11
+            For i = If(k < 6, 2, 1) To If(k < 6, Math.Max(2, Br.nspans), Br.nspans)
+                If b(k)(i).Bar > 0 AndAlso Math.Abs(e.Y - b(k)(i).AtY) <= 4 AndAlso e.X >= b(k)(i).AtX1 - 2 AndAlso e.X <= b(k)(i).AtX2 + 2 Then
+                    Select Case k Mod 6
+                        Case 0
+                            EditMainBar(b(k), i, k < 6)
+                        Case 1
+                            EditCutBar(b(k), i, k < 6)
+                        Case Else
+                            EditSpliceBar(b, k, i)
+                    End Select
+                    Exit Sub
+                End If
+            Next
+        Next
+    End Sub
+
+    Private Sub EditMainBar(ByVal bars() As V_Slab_5_Data.Reinforcing_5, ByVal i As Integer, ByVal top As Boolean)
+        Using f As New Form9
+            f.Text = If(top, "Edit Top Bar", "Edit Bottom Bar")
+            f.BarSize.SelectedIndex = bars(i).Bar - 4
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Or f.BarSize.SelectedIndex < 0 Or f.BarSize.SelectedIndex > 7 Then Exit Sub
+            bars(i).Bar = f.BarSize.SelectedIndex + 4
+        End Using
+        BarsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Form1 edits a cut bar over support i (top: X1 on span i-1, X2 on span i) or in span i; a
+    ''' new size gets its own extensions, as the layout gives them.
+    ''' </summary>
+    Private Sub EditCutBar(ByVal bars() As V_Slab_5_Data.Reinforcing_5, ByVal i As Integer, ByVal top As Boolean)
+        Dim DE(,,) As design_summary = If(InteriorStripLayout, DE_I, DE_E)
+        Dim bar As Integer = bars(i).Bar
+        Using f As New Form1
+            f.isTop = If(top, -1, 0)
+            f.isIS = If(InteriorStripLayout, -1, 0)
+            f.i = i
+            f.Text = "Edit Cut Bar - " & If(top, "SUPPORT #", "SPAN #") & i
+            f.SLabel.Text = "from Left Support of Span #" & If(top, i - 1, i)
+            f.ELabel.Text = "from Left Support of Span #" & i
+            f.BarSize.SelectedIndex = bar - 4
+            f.StartCut.Text = strs13(bars(i).X1)
+            f.EndCut.Text = strs13(bars(i).X2)
+            f.RebarEff.Value = bars(i).Reff
+            f.BarL.Text = "Bar Length =" & strs33(bars(i).L) & " Ft."
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Then Exit Sub
+            If f.BarSize.SelectedIndex >= 0 And f.BarSize.SelectedIndex < 8 Then bars(i).Bar = f.BarSize.SelectedIndex + 4
+            bars(i).X1 = Val(f.StartCut.Text)
+            bars(i).X2 = Val(f.EndCut.Text)
+            bars(i).Reff = f.RebarEff.Value
+        End Using
+        bars(i).L = BarLength(bars(i), top, i)
+        If bars(i).Bar <> bar And top Then
+            bars(i).ext1 = get_negext(i - 1, DE(bars(i).Bar - 4, i - 1, 7).dneg, bardia(bars(i).Bar))
+            bars(i).ext2 = get_negext(i, DE(bars(i).Bar - 4, i, 7).dneg, bardia(bars(i).Bar))
+        ElseIf bars(i).Bar <> bar Then
+            bars(i).ext1 = get_posext(i, DE(bars(i).Bar - 4, i, 7).dpos, bardia(bars(i).Bar))
+            bars(i).ext2 = bars(i).ext1
+        End If
+        BarsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Form5 edits splice bar k (StripBars order) of support or span i, or deletes it (an outer
+    ''' splice L1 or R1 then takes the inner one's place); ChainBars places the chain again. Its
+    ''' laps must fit: an outer bar's lap within what the inner bar has left past its own lap
+    ''' (DialogReturnFlag 1 on entry), an inner bar's own lap within its length past the outer
+    ''' bar's lap.
+    ''' </summary>
+    Private Sub EditSpliceBar(ByVal b As V_Slab_5_Data.Reinforcing_5()(), ByVal k As Integer, ByVal i As Integer)
+        Dim top As Boolean = k < 6
+        Dim outer As Boolean = k Mod 2 = 0
+        Dim mate() As V_Slab_5_Data.Reinforcing_5 = b(If(outer, k + 1, k - 1))
+        Using f As New Form5
+            f.IsTopBar = If(top, -1, 0)
+            f.DialogReturnFlag = If(outer And mate(i).Bar > 0, 1, 0)
+            SpliceL = If(outer, If(mate(i).Bar > 0, mate(i).L - mate(i).Splice, 0), mate(i).Splice)
+            ' The longest stock reinforcing bar, 60 ft.
+            MaxBarLength = 60
+            f.Text = "Edit Splice Bar - " & If(top, "SUPPORT #", "SPAN #") & i
+            For n = 4 To 11
+                f.LdSpliceTable.Rows.Add("#" & n, Br.SpliceTop(n), Br.SpliceBottom(n))
+            Next
+            f.BarSize.SelectedIndex = b(k)(i).Bar - 4
+            f.RebarEff.Value = b(k)(i).Reff
+            f.BarLength.Text = strs13(b(k)(i).L)
+            f.SpliceLength.Text = strs13(b(k)(i).Splice)
+            f.ShowDialog(Me)
+            Select Case f.DialogReturnFlag
+                Case 1
+                    If f.BarSize.SelectedIndex >= 0 And f.BarSize.SelectedIndex < 8 Then b(k)(i).Bar = f.BarSize.SelectedIndex + 4
+                    b(k)(i).Reff = f.RebarEff.Value
+                    b(k)(i).L = Val(f.BarLength.Text)
+                    b(k)(i).Splice = Val(f.SpliceLength.Text)
+                Case 2
+                    If outer And mate(i).Bar > 0 Then
+                        b(k)(i) = mate(i)
+                        mate(i).Bar = 0
+                    Else
+                        b(k)(i).Bar = 0
+                    End If
+                Case Else
+                    Exit Sub
+            End Select
+        End Using
+        ChainBars(b, top, i)
+        BarsChanged()
+    End Sub
+
+    Private Sub BarSpaButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBarSpaButton.Click, BBarSpaButton.Click
+        Dim top As Boolean = sender Is TBarSpaButton
+        Dim spa As Single
+        Using f As New Form7
+            f.Text = CType(sender, ToolStripButton).ToolTipText
+            f.BarSpa.Text = strs13(BarSpacing(top))
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Then Exit Sub
+            spa = Val(f.BarSpa.Text)
+        End Using
+        If top And InteriorStripLayout Then
+            Br.ISTSpa = spa
+        ElseIf top Then
+            Br.ESTSpa = spa
+        ElseIf InteriorStripLayout Then
+            Br.ISBspa = spa
+        Else
+            Br.ESBspa = spa
+        End If
+        BarsChanged()
+    End Sub
+
+    Private Sub CopyBars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyBars.Click, MirrorBars.Click
+        Dim top As Boolean, fr, t As Integer
+        Using f As New Form8
+            f.IsCopy = If(sender Is CopyBars, -1, 0)
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Then Exit Sub
+            top = f.TopBars.Checked
+            fr = CInt(f.FromHere.Value)
+            t = CInt(f.ToHere.Value)
+        End Using
+        CopyStripBars(StripBars(InteriorStripLayout), top, fr, t, sender Is CopyBars)
+        BarsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Copies, or mirrors left for right, the top bars of support fr onto support t, or the bottom
+    ''' bars of span fr onto span t: the sizes, lengths and laps of the main and splice bars, which
+    ''' ChainBars places, and the cut bar at the same distances from the support (top) or from the
+    ''' ends of the span.
+    ''' </summary>
+    Private Sub CopyStripBars(ByVal b As V_Slab_5_Data.Reinforcing_5()(), ByVal top As Boolean, ByVal fr As Integer, ByVal t As Integer, ByVal copy As Boolean)
+        Dim m As Integer = If(top, 0, 6)
+        Dim dest() As Integer = If(copy, {0, 1, 2, 3, 4, 5}, {0, 1, 4, 5, 2, 3})
+        Dim c As V_Slab_5_Data.Reinforcing_5 = b(m + 1)(fr)
+        Dim x1 As Single = c.X1
+        For k = 0 To 5
+            If k <> 1 Then b(m + dest(k))(t) = b(m + k)(fr)
+        Next
+        ChainBars(b, top, t)
+        If top Then
+            c.X1 = Br.l(t - 1) - If(copy, Br.l(fr - 1) - x1, c.X2)
+            If Not copy Then c.X2 = Br.l(fr - 1) - x1
+        ElseIf Not copy Then
+            c.X1 = Br.l(t) - c.X2
+            c.X2 = Br.l(t) - x1
+        End If
+        If Not copy Then
+            x1 = c.ext1
+            c.ext1 = c.ext2
+            c.ext2 = x1
+        End If
+        c.L = BarLength(c, top, t)
+        b(m + 1)(t) = c
+    End Sub
+
+    Private Sub InteriorToExterior_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InteriorToExterior.Click, ExteriorToInterior.Click
+        Dim toES As Boolean = sender Is InteriorToExterior
+        Dim src = StripBars(toES), dst = StripBars(Not toES)
+        If MessageBox.Show("This will Overwrite the " & If(toES, "Exterior", "Interior") & " Strip Reinforcing Layout. Do you Want to Continue?", "Overwrite Reinforcing Layout Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+        For k = 0 To 11
+            Array.Copy(src(k), dst(k), src(k).Length)
+        Next
+        If toES Then
+            Br.ESTSpa = Br.ISTSpa
+            Br.ESBspa = Br.ISBspa
+        Else
+            Br.ISTSpa = Br.ESTSpa
+            Br.ISBspa = Br.ESBspa
+        End If
+        BarsChanged()
+    End Sub
+
+    Private Sub ResetBars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetTop.Click, ResetBottom.Click
+        Cursor = Cursors.WaitCursor
+        If sender Is ResetTop Then
+            ResetTopBars(InteriorStripLayout, LayoutMaxBar)
+        ElseIf InteriorStripLayout Then
+            ResetBottomBars_I(LayoutMaxBar)
+        Else
+            ResetBottomBars_E(LayoutMaxBar)
+        End If
+        Cursor = Cursors.Default
+        BarsChanged()
+    End Sub
 #End Region
 
 #Region "Substructure design"

@@ -535,5 +535,157 @@ Partial Module Module1
         ResetBottomBars_E = True
     End Function
 
+    ''' <summary>
+    ''' The bar records of the interior (isIS) or exterior strip: 0 top main, 1 top cut, 2 to 5 top
+    ''' splices L1, L2, R1, R2 (indexed by support), then 6 to 11 the same for the bottom bars
+    ''' (indexed by span). The arrays are Br's own, so writing an element changes the project.
+    ''' </summary>
+    Public Function StripBars(ByVal isIS As Boolean) As V_Slab_5_Data.Reinforcing_5()()
+        With Br
+            If isIS Then
+                Return {.ISTBMain, .ISTBcut, .ISTBspliceL1, .ISTBspliceL2, .ISTBspliceR1, .ISTBspliceR2,
+                        .ISBBMain, .ISBBcut, .ISBBspliceL1, .ISBBspliceL2, .ISBBspliceR1, .ISBBspliceR2}
+            End If
+            Return {.ESTBMain, .ESTBcut, .ESTBspliceL1, .ESTBspliceL2, .ESTBspliceR1, .ESTBspliceR2,
+                    .ESBBMain, .ESBBcut, .ESBBspliceL1, .ESBBspliceL2, .ESBBspliceR1, .ESBBspliceR2}
+        End With
+    End Function
+
+    ''' <summary>
+    ''' Length in feet of a bar over support i (top, X1 on span i-1 and X2 on span i) or in span i.
+    ''' </summary>
+    Public Function BarLength(ByVal bar As V_Slab_5_Data.Reinforcing_5, ByVal top As Boolean, ByVal i As Integer) As Single
+        If top Then Return Br.l(i - 1) - bar.X1 + bar.X2
+        Return bar.X2 - bar.X1
+    End Function
+
+    ''' <summary>
+    ''' Places the main bar and its splice bars of support i (top, b(0) on) or span i (bottom, b(6)
+    ''' on) from their lengths L and laps Splice. The left chain L1, L2, main starts at the left
+    ''' end of span i (bottom), or of span 1 or the middle of span i-1 (top); each bar starts
+    ''' Splice before the end of the bar before it. The right chain R1, R2, main runs the same way
+    ''' back from the right end of span i, or of the last span or the middle of span i (top).
+    ''' </summary>
+    Public Sub ChainBars(ByVal b As V_Slab_5_Data.Reinforcing_5()(), ByVal top As Boolean, ByVal i As Integer)
+        Dim k, m As Integer, x As Single
+        m = If(top, 0, 6)
+        x = 0
+        If top And i > 2 Then x = Br.l(i - 1) / 2
+        For k = m + 2 To m + 3
+            If b(k)(i).Bar > 0 Then
+                b(k)(i).X1 = x
+                b(k)(i).X2 = x + b(k)(i).L
+                x = b(k)(i).X2 - b(k)(i).Splice
+            End If
+        Next
+        b(m)(i).X1 = x
+        x = Br.l(i)
+        If top And i < Br.nspans Then x = Br.l(i) / 2
+        For k = m + 4 To m + 5
+            If b(k)(i).Bar > 0 Then
+                b(k)(i).X2 = x
+                b(k)(i).X1 = x - b(k)(i).L
+                x = b(k)(i).X1 + b(k)(i).Splice
+            End If
+        Next
+        b(m)(i).X2 = x
+        b(m)(i).L = BarLength(b(m)(i), top, i)
+    End Sub
+
+    ''' <summary>
+    ''' Lays out the top bars of the interior (isIS) or exterior strip over supports 2 to nspans
+    ''' (support 2 alone for one span) as ResetBottomBars_I does the bottom bars, starting from the
+    ''' current top spacing: no splices, main bars from the end of the bridge or the middle of the
+    ''' span on each side; main and cut bar sizes climb from #4 until they give more than the
+    ''' largest required area near the support with an allowable crack spacing there, the spacing
+    ''' shrinking (and every support starting again) once both reach mb; then FindTBCut_I/_E
+    ''' places the cut bars. Returns -1, or 0 when no spacing from 0.1 in. up is enough.
+    ''' </summary>
+    Public Function ResetTopBars(ByVal isIS As Boolean, ByVal mb As Integer) As Integer
+        Dim b = StripBars(isIS)
+        Dim DE(,,) As design_summary = If(isIS, DE_I, DE_E)
+        Dim s, j, n, kb, sp, last, maxbar As Integer, spa, spa0, asreq, x As Single, c As SectionCheckPoint
+        last = Math.Max(2, Br.nspans)
+        For s = 2 To last
+            For j = 2 To 5
+                b(j)(s).Bar = 0
+            Next
+            ChainBars(b, True, s)
+            b(0)(s).Reff = 100
+            b(1)(s).Reff = 100
+            b(1)(s).X1 = b(0)(s).X1
+            b(1)(s).X2 = b(0)(s).X2
+            b(0)(s).Bar = 4
+            b(1)(s).Bar = 4
+        Next
+        spa = If(isIS, Br.ISTSpa, Br.ESTSpa)
+        maxbar = mb
+        Do
+            spa0 = spa
+            For s = 2 To last
+                b(0)(s).Bar = 4
+                b(1)(s).Bar = 4
+                Do
+                    ' The largest required area at the larger bar size over the half spans next
+                    ' to the support (the whole span next to an end support).
+                    kb = Math.Max(b(0)(s).Bar, b(1)(s).Bar)
+                    asreq = 0
+                    For n = s - 1 To Math.Min(s, Br.nspans)
+                        For j = 0 To 14
+                            If (n < s And (j >= 7 Or n = 1)) Or (n = s And (j <= 7 Or n = Br.nspans)) Then
+                                If DE(kb - 4, n, j).asn > asreq Then
+                                    asreq = DE(kb - 4, n, j).asn
+                                    sp = n
+                                    x = SD(n, j).x
+                                End If
+                            End If
+                        Next
+                    Next
+                    If isIS Then setTopBarSections_I() Else setTopBarSections_E()
+                    b(1)(s).Ld = GetTB_Ld(b(1)(s).Bar)
+                    b(1)(s).ext1 = get_negext(s - 1, DE(b(1)(s).Bar - 4, s - 1, 7).dneg, bardia(b(1)(s).Bar))
+                    b(1)(s).ext2 = get_negext(s, DE(b(1)(s).Bar - 4, s, 7).dneg, bardia(b(1)(s).Bar))
+                    c = If(isIS, getTopSection_I(sp, b(1)(s).Bar, x), getTopSection_E(sp, b(1)(s).Bar, x))
+                    If (AsBar(b(0)(s).Bar) + AsBar(b(1)(s).Bar)) * 6 / spa > asreq And Not (c.Smax > 0 AndAlso (c.Smax < spa Or c.AsP < c.AsR)) Then Exit Do
+                    ' Sizes climb as in ResetBottomBars_I: (4,4), (5,4), (5,5), (6,4)... up to
+                    ' maxbar; then the spacing drops by 0.5 down to 5 in., maxbar goes to 11, and
+                    ' the spacing drops by 0.25 down to 1 in. and by 0.1 below.
+                    If b(0)(s).Bar < maxbar Then
+                        If b(0)(s).Bar > b(1)(s).Bar Then
+                            b(1)(s).Bar += 1
+                        Else
+                            b(0)(s).Bar += 1
+                            If b(1)(s).Bar > 4 Then b(1)(s).Bar -= 1
+                        End If
+                    ElseIf b(1)(s).Bar < maxbar Then
+                        b(1)(s).Bar += 1
+                    ElseIf spa > 5 Then
+                        spa -= 0.5
+                    ElseIf spa > 1 And maxbar <> 11 Then
+                        maxbar = 11
+                    ElseIf spa > 1 Then
+                        spa -= 0.25
+                    ElseIf spa >= 0.1 Then
+                        spa -= 0.1
+                    Else
+                        Return False
+                    End If
+                    If isIS Then Br.ISTSpa = spa Else Br.ESTSpa = spa
+                Loop While spa = spa0
+                If spa <> spa0 Then Exit For
+            Next
+        Loop While spa <> spa0
+
+        ' The cut bars first reach Ld past the support on either side.
+        For s = 2 To Br.nspans
+            b(1)(s).X1 = Br.l(s - 1) - b(1)(s).Ld
+            b(1)(s).X2 = b(1)(s).Ld
+            If isIS Then FindTBCut_I(s) Else FindTBCut_E(s)
+        Next
+        For s = 2 To last
+            b(1)(s).L = BarLength(b(1)(s), True, s)
+        Next
+        Return True
+    End Function
 
 End Module

@@ -1,0 +1,163 @@
+''' <summary>
+''' The Reinforcing Layout page: first layout, bar edits, bar spacing, copies between strips and
+''' the load rating of the strips (jobs J14 and J15).
+''' </summary>
+Public Class LayoutTests
+
+    ' A new two-span project of 30 ft spans and 15 in. flat slabs (with special vehicles SV(1) to
+    ' SV(svnum)), shown on the Reinforcing Layout page after its analysis.
+    Private Shared Function LayoutPage(Optional svnum As Integer = 0) As MainForm
+        Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
+        f.Show()
+        NewVSlab()
+        Br.SVnum = svnum
+        Br.nspans = 2
+        For i = 1 To 2
+            Br.l(i) = 30 : Br.tslab(i) = 15
+        Next
+        Br.skew = 0
+        IsAnalysisCurrent = False
+        f.TabControl1.SelectedIndex = 6
+        f.TabControl1.SelectedIndex = 7
+        f.InteriorStrip.PerformClick()
+        f.IStripPic.Refresh()
+        Return f
+    End Function
+
+    ' Within round-off, as the picture marks the check points.
+    Private Shared Sub AssertProvidedMeetsRequired(p(,) As SectionCheckPoint, n() As Integer)
+        For i = 1 To Br.nspans
+            Assert.True(n(i) > 0)
+            For j = 1 To n(i)
+                Assert.True(p(i, j).AsP >= p(i, j).AsR - 0.0001, $"span {i} at {p(i, j).X}: {p(i, j).AsP} < {p(i, j).AsR}")
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FirstLayoutProvidesTheRequiredSteelAtEveryCheckPoint()
+        Dim f = LayoutPage()
+        Try
+            Assert.False(Br.IsFirstPass)
+            For Each b In {StripBars(True), StripBars(False)}
+                Assert.InRange(b(0)(2).Bar, 4, 11)
+                Assert.InRange(b(6)(1).Bar, 4, 11)
+                ' Top cut bars stop within the spans next to the support, bottom ones within the span.
+                Assert.InRange(b(1)(2).X1, 0.01, 29.99)
+                Assert.InRange(b(1)(2).X2, 0.01, 29.99)
+                Assert.InRange(b(7)(2).X1, 0.01, b(7)(2).X2 - 0.01)
+            Next
+            AssertProvidedMeetsRequired(ISTSCP, nISTSCP)
+            AssertProvidedMeetsRequired(ISBSCP, nISBSCP)
+            AssertProvidedMeetsRequired(ESTSCP, nESTSCP)
+            AssertProvidedMeetsRequired(ESBSCP, nESBSCP)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClickedCutBarIsEditedAndCheckedWhereItWasMoved()
+        Dim f = LayoutPage()
+        Try
+            Dim c = Br.ISTBcut(2)
+            Dim click As New MouseEventArgs(MouseButtons.Left, 1, CInt((c.AtX1 + c.AtX2) / 2), CInt(c.AtY), 0)
+            Answering(Sub() f.IStripPic_MouseClick(f.IStripPic, click),
+                      Sub(d)
+                          Dim cut = CType(d, Form1)
+                          Assert.Equal("Edit Cut Bar - SUPPORT #2", cut.Text)
+                          cut.StartCut.Text = "28"
+                          cut.EndCut.Text = "8"
+                          Press(cut, "Ok")
+                      End Sub)
+            Assert.Equal(28, Br.ISTBcut(2).X1)
+            Assert.Equal(8, Br.ISTBcut(2).X2)
+            Assert.Equal(10, Br.ISTBcut(2).L)
+            Assert.True(IsProjectChanged)
+            ' Cut short over span 1 the main bars alone no longer carry the moment past the cut.
+            Dim atCut = Enumerable.Range(1, nISTSCP(1)).Select(Function(j) ISTSCP(1, j)).Single(Function(p) Math.Abs(p.X - 28 - c.ext1) < 0.001)
+            Assert.True(atCut.AsP < atCut.AsR)
+            Assert.Contains(Enumerable.Range(1, nISTSCP(2)).Select(Function(j) ISTSCP(2, j).X), Function(x) Math.Abs(x - 8 + c.ext2) < 0.001)
+
+            ' A later analysis keeps the edited bar and checks it again.
+            f.TabControl1.SelectedIndex = 6
+            Br.tslab(1) = 16
+            f.ProjectChanged()
+            f.TabControl1.SelectedIndex = 7
+            Assert.True(f.AnalysisJustRan)
+            Assert.Equal(28, Br.ISTBcut(2).X1)
+            Assert.NotEqual(atCut.AsR, Enumerable.Range(1, nISTSCP(1)).Select(Function(j) ISTSCP(1, j)).Single(Function(p) Math.Abs(p.X - atCut.X) < 0.001).AsR)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BarSpacingOutsideOneToEighteenInchesIsRefused()
+        Dim f = LayoutPage()
+        Try
+            Dim spa = Br.ISTSpa
+            Dim seen = Answering(Sub() f.TBarSpaButton.PerformClick(),
+                                 Sub(d)
+                                     ' Ok, its warning answered, then Cancel, once this answer is done.
+                                     CType(d, Form7).BarSpa.Text = "20"
+                                     d.BeginInvoke(Sub()
+                                                       Press(d, "Ok")
+                                                       Press(d, "Cancel")
+                                                   End Sub)
+                                 End Sub)
+            Assert.Equal("Bar Spacing must be Between 1 Inch and 18 Inches", seen(1))
+            Assert.Equal(spa, Br.ISTSpa)
+
+            Answering(Sub() f.TBarSpaButton.PerformClick(), Sub(d)
+                                                                 CType(d, Form7).BarSpa.Text = "4.5"
+                                                                 Press(d, "Ok")
+                                                             End Sub)
+            Assert.Equal(4.5, Br.ISTSpa)
+            Assert.Equal("Top Bar Spacing = 4.500""", f.TBarSpaButton.Text)
+            Assert.Equal(4.5 * 2, ISTSCP(1, 1).Sprov)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InteriorBarsCopiedToTheExteriorStripAreCheckedThere()
+        Dim f = LayoutPage()
+        Try
+            Br.ISBBMain(1).Bar = 11
+            Dim seen = Answering(Sub() f.InteriorToExterior.PerformClick(), Sub(d) Press(d, "Yes"))
+            Assert.Contains("Overwrite the Exterior Strip", seen.Single())
+            Assert.Equal(11, Br.ESBBMain(1).Bar)
+            Assert.Equal(Br.ISTBcut(2).X1, Br.ESTBcut(2).X1)
+            Assert.Equal(Br.ISBspa, Br.ESBspa)
+            For j = 1 To nESBSCP(1)
+                Assert.True(ESBSCP(1, j).AsP >= AsBar(11) * 6 / Br.ESBspa)
+            Next
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StripsAreRatedForHL93AndTheSpecialVehicle()
+        SV(1) = New SpecialVehicle With {.desc = "Three Axles", .nwhls = 3}
+        SV(1).pwhl(1) = 10 : SV(1).pwhl(2) = 20 : SV(1).pwhl(3) = 20
+        SV(1).wdist(2) = 14 : SV(1).wdist(3) = 28
+        Dim f = LayoutPage(1)
+        Try
+            ' Rows 1 and 2 are HL-93 (inventory and operating), row 3 the special vehicle.
+            For Each row In {1, 3}
+                Assert.InRange(Enumerable.Range(1, nISLR_B(row, 1)).Min(Function(j) ISLR_B(row, 1, j).RF), 0.5, 5)
+                Assert.InRange(Enumerable.Range(1, nESLR_T(row, 2)).Min(Function(j) ESLR_T(row, 2, j).RF), 0.5, 5)
+            Next
+            ' No live moment at the end support.
+            Assert.Equal(0, ISLR_B(3, 1, 1).X)
+            Assert.Equal(99, ISLR_B(3, 1, 1).RF)
+        Finally
+            f.Close()
+            SV(1) = Nothing
+        End Try
+    End Sub
+
+End Class
