@@ -387,7 +387,7 @@ Public Class MainForm
     Private Sub IStripPic_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles IStripPic.Paint
         If Not IsAnalysisCurrent Or Br.nspans < 1 Or bridgel <= 0 Then Exit Sub
         Dim g As Graphics = e.Graphics, f As New Font("Arial", 8)
-        Dim lane() As Integer = {20, 68, 20, 44, 20, 44}
+        Dim lane() As Integer = {20, 92, 68, 44, 68, 44}
         Dim barPen() As Pen = {New Pen(Color.Blue, 2), New Pen(Color.DarkGreen, 2), New Pen(Color.Purple, 2)}
         Dim b = StripBars(InteriorStripLayout)
         Dim slab As New List(Of PointF), hmax As Single, s As String, ok As Boolean
@@ -408,7 +408,7 @@ Public Class MainForm
             For j = 0 To 14
                 slab.Add(New PointF(SX(BridgeX(i, SD(i, j).x)), Ymin + SD(i, j).h * Vscale))
             Next
-            g.DrawString("Span " & i & " = " & strs12(Br.l(i)) & " Ft.", f, Brushes.Black, SX(BridgeX(i, Br.l(i) / 2)) - 35, Ymax + 90)
+            g.DrawString("Span " & i & " = " & strs12(Br.l(i)) & " Ft.", f, Brushes.Black, SX(BridgeX(i, Br.l(i) / 2)) - 35, Ymax + 114)
         Next
         g.FillPolygon(Brushes.Gainsboro, slab.Concat({New PointF(SX(bridgel), Ymin), New PointF(SX(0), Ymin)}).ToArray)
         g.DrawPolygon(Pens.Black, slab.Concat({New PointF(SX(bridgel), Ymin), New PointF(SX(0), Ymin)}).ToArray)

@@ -93,6 +93,34 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub ClickedSpliceBarIsLengthenedThenDeleted()
+        Dim f = LayoutPage()
+        Try
+            ' A 10 ft splice bar at the right end of span 1, lapped 2 ft on the main bar.
+            Br.ISBBspliceR1(1) = New V_Slab_5_Data.Reinforcing_5 With {.Bar = 8, .Reff = 100, .L = 10, .Splice = 2}
+            ChainBars(StripBars(True), False, 1)
+            Assert.Equal(22, Br.ISBBMain(1).X2)
+            f.IStripPic.Refresh()
+            Dim r = Br.ISBBspliceR1(1)
+            Dim click As New MouseEventArgs(MouseButtons.Left, 1, CInt((r.AtX1 + r.AtX2) / 2), CInt(r.AtY), 0)
+            Answering(Sub() f.IStripPic_MouseClick(f.IStripPic, click), Sub(d)
+                                                                           CType(d, Form5).BarLength.Text = "12"
+                                                                           Press(d, "Ok")
+                                                                       End Sub)
+            Assert.Equal(18, Br.ISBBspliceR1(1).X1)
+            Assert.Equal(20, Br.ISBBMain(1).X2)
+            Assert.Contains(Enumerable.Range(1, nISBSCP(1)).Select(Function(j) ISBSCP(1, j).X), Function(x) x = 20)
+
+            f.IStripPic.Refresh()
+            Answering(Sub() f.IStripPic_MouseClick(f.IStripPic, click), Sub(d) Press(d, "Delete Bar"))
+            Assert.Equal(0, Br.ISBBspliceR1(1).Bar)
+            Assert.Equal(30, Br.ISBBMain(1).X2)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BarSpacingOutsideOneToEighteenInchesIsRefused()
         Dim f = LayoutPage()
         Try
