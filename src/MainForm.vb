@@ -118,6 +118,7 @@ Public Class MainForm
     ''' Every page shows the project's values.
     ''' </summary>
     Private Sub ShowProject()
+        ShowSupportPage()
     End Sub
 
     Private Sub SaveToolStripButton_Click(sender As Object, e As EventArgs) Handles SaveToolStripButton.Click
@@ -216,6 +217,208 @@ Public Class MainForm
 #End Region
 
 #Region "Substructure design"
+    Private ShowingSupport As Boolean
+
+    ''' <summary>
+    ''' The Substructure Design page (index 8) needs the analysis' reactions: when the project
+    ''' changed since the last run, moving onto it runs the analysis first, and when that cannot
+    ''' run the user stays where he was.
+    ''' </summary>
+    Private Sub SupportPage_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl1.Selecting
+        If e.TabPageIndex <> 8 Then Exit Sub
+        If Not IsAnalysisCurrent AndAlso Not RunProjectAnalysis() Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        ShowSupport()
+    End Sub
+
+    ''' <summary>
+    ''' A new or opened project starts the page at support 1.
+    ''' </summary>
+    Private Sub ShowSupportPage()
+        ' Mono draws no text in this bordered, padded label with the default text rendering.
+        PileLayout.UseCompatibleTextRendering = True
+        SupportDesign = 1
+        ShowSupport()
+    End Sub
+
+    ''' <summary>
+    ''' Shows support SupportDesign. With a current analysis its cap depths, pile layout and pile
+    ''' loads are found afresh first.
+    ''' </summary>
+    Private Sub ShowSupport()
+        If SupportDesign < 1 Or SupportDesign > Br.nspans + 1 Then SupportDesign = 1
+        Dim s As Integer = SupportDesign
+        If IsAnalysisCurrent Then
+            FindCapDepths(s)
+            GetPileSpa(s)
+            getPileLoads(s)
+        End If
+        ShowingSupport = True
+        TextBox27.Text = Str(Support(s).Bpos)
+        TextBox30.Text = Str(Support(s).Bneg)
+        TextBox28.Text = Str(Support(s).Tcentroid)
+        TextBox29.Text = Str(Support(s).Bcentroid)
+        TextBox31.Text = Str(Support(s).CapDrop)
+        TextBox32.Text = Str(Support(s).PavementDL)
+        TextBox33.Text = Str(Support(s).MinOH)
+        ShearB.Text = Str(Support(s).Bv)
+        Sheard.Text = Str(Support(s).dv)
+        If Support(s).UseFb Then UseBMin.Checked = True Else EnterB.Checked = True
+        If Support(s).UseFd Then UseDMin.Checked = True Else EnterD.Checked = True
+        If Support(s).IsCap Then CapType.Checked = True Else WallType.Checked = True
+        If Support(s).IsCap Then SBox1.Image = SBox2.Image Else SBox1.Image = SBox3.Image
+        UseDynamic.Checked = Support(s).UseDynamic
+        PileFt.SelectedIndex = PileFt.Items.IndexOf(CStr(Support(s).PileSpaFt))
+        PileIn.SelectedIndex = PileIn.Items.IndexOf(CStr(Support(s).PileSpaIn))
+        ShowingSupport = False
+        Label53.Text = "d [+] = " & Format(Support(s).dpos, "0.00") & " Inches"
+        Label54.Text = "d [-] = " & Format(Support(s).dneg, "0.00") & " Inches"
+        PileLayout.Text = Support(s).nSpa & " Spaces @ " & Support(s).PileSpaFt & "'-" & Support(s).PileSpaIn & """,  Overhangs " & Format(Support(s).Overhang, "0.00") & "'"
+        ExtPileLoad.Text = Format(Support(s).ExtPile, "0.00") & " Kips"
+        IntPileLoad.Text = Format(Support(s).IntPile, "0.00") & " Kips"
+        MinPileLoad.Text = Format(Support(s).Uplift, "0.00") & " Kips"
+        If Support(s).IsDesigned Then
+            SubDesigned.Text = "SUPPORT #" & s & " DESIGN ACCEPTED"
+            SubDesigned.ForeColor = Color.Green
+        Else
+            SubDesigned.Text = "SUPPORT #" & s & " DESIGN NOT ACCEPTED"
+            SubDesigned.ForeColor = Color.Red
+        End If
+        PrevSupport.Enabled = s > 1
+        NextSupport.Enabled = s < Br.nspans + 1
+    End Sub
+
+    ''' <summary>
+    ''' The cap is CapDrop deeper than the slab over the support (h as DesignCap takes it); d[+]
+    ''' reaches the bottom steel and d[-] the top steel.
+    ''' </summary>
+    Private Sub FindCapDepths(ByVal s As Integer)
+        Dim h As Single
+        If s = 1 Then
+            h = Support(s).CapDrop + Br.tslab(1)
+        ElseIf s = Br.nspans + 1 Then
+            h = Support(s).CapDrop + Br.tslab(Br.nspans)
+        Else
+            h = Support(s).CapDrop + SD(s, 0).h
+        End If
+        Support(s).dpos = h - Support(s).Bcentroid
+        Support(s).dneg = h - Support(s).Tcentroid
+    End Sub
+
+    ''' <summary>
+    ''' A change of the shown support: the project must be saved again and the support's design
+    ''' accepted again. The superstructure analysis does not read the supports.
+    ''' </summary>
+    Private Sub SupportChanged()
+        IsProjectChanged = True
+        Support(SupportDesign).IsDesigned = False
+        ShowSupport()
+    End Sub
+
+    Private Sub SupportBox_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBox27.Validating, TextBox28.Validating, TextBox29.Validating, TextBox30.Validating, TextBox31.Validating, TextBox32.Validating, TextBox33.Validating, ShearB.Validating, Sheard.Validating
+        Dim box As TextBox = CType(sender, TextBox)
+        Dim v, old As Single
+        Try
+            v = Val(box.Text)
+            With Support(SupportDesign)
+                Select Case box.Name
+                    Case "TextBox27" : old = .Bpos : .Bpos = v
+                    Case "TextBox30" : old = .Bneg : .Bneg = v
+                    Case "TextBox28" : old = .Tcentroid : .Tcentroid = v
+                    Case "TextBox29" : old = .Bcentroid : .Bcentroid = v
+                    Case "TextBox31" : old = .CapDrop : .CapDrop = v
+                    Case "TextBox32" : old = .PavementDL : .PavementDL = v
+                    Case "TextBox33" : old = .MinOH : .MinOH = v
+                    Case "ShearB" : old = .Bv : .Bv = v
+                    Case "Sheard" : old = .dv : .dv = v
+                    Case Else : Exit Sub
+                End Select
+            End With
+            box.Text = Str(v)
+            If v <> old Then SupportChanged()
+        Catch
+            MessageBox.Show("Entry Error, Please Revise Entry", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            box.Select()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The toolbar's buttons take no focus, so a click does not validate the box being typed in:
+    ''' this lands its entry first.
+    ''' </summary>
+    Private Sub LandSupportEntry()
+        If TypeOf ActiveControl Is TextBox Then SupportBox_Validating(ActiveControl, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' The radios, the check box and the pile spacing lists are read together into the shown
+    ''' support. Showing a support sets them without this.
+    ''' </summary>
+    Private Sub SupportChoice_Changed(sender As Object, e As EventArgs) Handles UseBMin.CheckedChanged, UseDMin.CheckedChanged, CapType.CheckedChanged, UseDynamic.CheckedChanged, PileFt.SelectedIndexChanged, PileIn.SelectedIndexChanged
+        If ShowingSupport Or SupportDesign < 1 Then Exit Sub
+        Try
+            With Support(SupportDesign)
+                .UseFb = UseBMin.Checked
+                .UseFd = UseDMin.Checked
+                .IsCap = CapType.Checked
+                .UseDynamic = UseDynamic.Checked
+                .PileSpaFt = CInt(Val(PileFt.Text))
+                .PileSpaIn = CInt(Val(PileIn.Text))
+            End With
+            SupportChanged()
+        Catch
+            MessageBox.Show("Entry Error, Please Revise Entry", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub PrevSupport_Click(sender As Object, e As EventArgs) Handles PrevSupport.Click
+        LandSupportEntry()
+        If SupportDesign > 1 Then SupportDesign -= 1
+        ShowSupport()
+    End Sub
+
+    Private Sub NextSupport_Click(sender As Object, e As EventArgs) Handles NextSupport.Click
+        LandSupportEntry()
+        If SupportDesign < Br.nspans + 1 Then SupportDesign += 1
+        ShowSupport()
+    End Sub
+
+    ''' <summary>
+    ''' A cap is designed (DesignCap) and accepted only when its steel is tension controlled; a
+    ''' wall support is accepted with its pile loads.
+    ''' </summary>
+    Private Sub AcceptDesign_Click(sender As Object, e As EventArgs) Handles AcceptDesign.Click
+        LandSupportEntry()
+        Dim s As Integer = SupportDesign
+        If Support(s).IsCap AndAlso Not DesignCap(s) Then
+            MessageBox.Show("The Cap Steel Strain is Less Than 0.005 (Not Tension Controlled), Please Revise the Cap Dimensions or Pile Spacing", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        Support(s).IsDesigned = True
+        IsProjectChanged = True
+        ShowSupport()
+    End Sub
+
+    Private Sub CopySupport_Click(sender As Object, e As EventArgs) Handles CopySupport.Click
+        LandSupportEntry()
+        Using frm As New Form10
+            frm.FromHere.Maximum = Br.nspans + 1
+            frm.ToHere.Maximum = Br.nspans + 1
+            frm.ShowDialog()
+            If frm.DialogReturnFlag <> 1 Then Exit Sub
+            SupportDesign = CInt(frm.ToHere.Value)
+            Support(SupportDesign) = Support(CInt(frm.FromHere.Value))
+        End Using
+        SupportChanged()
+    End Sub
+
+    Private Sub SetDefaultValues_Click(sender As Object, e As EventArgs) Handles SetDefaultValues.Click
+        Using frm As New DVSubstr
+            frm.ShowDialog()
+        End Using
+    End Sub
 #End Region
 
 #Region "Report"

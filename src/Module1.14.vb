@@ -204,7 +204,7 @@ Partial Module Module1
         Support(s).Ascant = CriticalS.AsCalc
 
         X = 0.003 * (0.85 * Beta * Br.Fc * Support(s).Bneg * Support(s).dneg / (Support(s).Ascant * Br.Fy) - 1)
-        If X < 0.005 Then
+        If Not (X >= 0.005) Then
             DesignCap = False
             Exit Function
         End If
@@ -214,7 +214,7 @@ Partial Module Module1
         Support(s).Asneg = CriticalS.AsCalc
 
         X = 0.003 * (0.85 * Beta * Br.Fc * Support(s).Bneg * Support(s).dneg / (Support(s).Asneg * Br.Fy) - 1)
-        If X < 0.005 Then
+        If Not (X >= 0.005) Then
             DesignCap = False
             Exit Function
         End If
@@ -224,7 +224,7 @@ Partial Module Module1
         Support(s).Aspos = CriticalS.AsCalc
 
         X = 0.003 * (0.85 * Beta * Br.Fc * Support(s).Bpos * Support(s).dpos / (Support(s).Aspos * Br.Fy) - 1)
-        If X < 0.005 Then
+        If Not (X >= 0.005) Then
             DesignCap = False
             Exit Function
         End If

@@ -535,7 +535,8 @@ Partial Module Module1
         Br.LR_FWS = My.Settings.LR_FWS
         Br.LR_PhiCPhis = My.Settings.LR_PhicPhis
 
-        ' Every support a project can have (nspans up to 9) starts from DVSubstr's values.
+        ' Every support a project can have (nspans up to 9) starts from DVSubstr's values, and its
+        ' shear width and depth are the flexure ones, as the Substructure Design page first shows.
         For i = 1 To 10
             Support(i) = New CapData
             Support(i).IsCap = My.Settings.IsCapType
@@ -547,6 +548,7 @@ Partial Module Module1
             Support(i).CapDrop = My.Settings.CapDrop
             Support(i).PavementDL = My.Settings.PavementDL
             Support(i).MinOH = My.Settings.MinOH
+            Support(i).UseFb = True : Support(i).UseFd = True
         Next
         SaveFile = ""
     End Sub
