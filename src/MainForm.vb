@@ -219,6 +219,27 @@ Public Class MainForm
 #End Region
 
 #Region "Report"
+    ''' <summary>
+    ''' The report needs the analysis: opening the Report Page (index 9) runs it when the project
+    ''' changed since the last run. When it cannot run, the user is told and stays on the page.
+    ''' </summary>
+    Private Sub Report_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl1.Selecting
+        If e.TabPageIndex <> 9 Then Exit Sub
+        If Not IsAnalysisCurrent AndAlso Not RunProjectAnalysis() Then e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Every visit of the Report Page shows the report of the project and print options as they
+    ''' are now.
+    ''' </summary>
+    Private Sub Report_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles TabControl1.Selected
+        If e.TabPageIndex <> 9 Then Exit Sub
+        Dim old As PdfiumViewer.PdfDocument = PdfViewer1.Document
+        Cursor = Cursors.WaitCursor
+        PdfViewer1.Document = PdfiumViewer.PdfDocument.Load(ReportPdf())
+        Cursor = Cursors.Default
+        If old IsNot Nothing Then old.Dispose()
+    End Sub
 #End Region
 
 End Class

@@ -204,12 +204,12 @@ Partial Module Module1
             For i = 0 To 14
 
                 ' Dead load has a single sign, so positive and negative start equal. 1.25 applies
-                ' to the slab and rails and 1.5 to the wearing surface. Moments are multiplied by
-                ' 1000 here and shears are not.
+                ' to the slab and rails and 1.5 to the wearing surface. Kips become pounds, as the
+                ' line and vehicle terms below are.
                 DE_I_LS(j, i).Mupos = 1000 * (1.25 * (DeadM(j, i) + ISRailFactor * Dist(j, i).mfull) + 1.5 * ISFWS * Dist(j, i).mfull)
                 DE_I_LS(j, i).Muneg = 1000 * (1.25 * (DeadM(j, i) + ISRailFactor * Dist(j, i).mfull) + 1.5 * ISFWS * Dist(j, i).mfull)
-                DE_I_LS(j, i).Vumax = 1.25 * (DeadV(j, i) + ISRailFactor * Dist(j, i).vfull) + 1.5 * ISFWS * Dist(j, i).vfull
-                DE_I_LS(j, i).Vumin = 1.25 * (DeadV(j, i) + ISRailFactor * Dist(j, i).vfull) + 1.5 * ISFWS * Dist(j, i).vfull
+                DE_I_LS(j, i).Vumax = 1000 * (1.25 * (DeadV(j, i) + ISRailFactor * Dist(j, i).vfull) + 1.5 * ISFWS * Dist(j, i).vfull)
+                DE_I_LS(j, i).Vumin = 1000 * (1.25 * (DeadV(j, i) + ISRailFactor * Dist(j, i).vfull) + 1.5 * ISFWS * Dist(j, i).vfull)
 
                 DE_I_LS(j, i).Mspos = 1000 * (DeadM(j, i) + ISRailFactor * Dist(j, i).mfull + ISFWS * Dist(j, i).mfull)
                 DE_I_LS(j, i).Msneg = 1000 * (DeadM(j, i) + ISRailFactor * Dist(j, i).mfull + ISFWS * Dist(j, i).mfull)
@@ -331,8 +331,8 @@ Partial Module Module1
 
                 DE_E_LS(j, i).Mupos = 1000 * (1.25 * (DeadM(j, i) + ESRailFactor * Dist(j, i).mfull) + 1.5 * ESFWS * Dist(j, i).mfull)
                 DE_E_LS(j, i).Muneg = 1000 * (1.25 * (DeadM(j, i) + ESRailFactor * Dist(j, i).mfull) + 1.5 * ESFWS * Dist(j, i).mfull)
-                DE_E_LS(j, i).Vumax = 1.25 * (DeadV(j, i) + ESRailFactor * Dist(j, i).vfull) + 1.5 * ESFWS * Dist(j, i).vfull
-                DE_E_LS(j, i).Vumin = 1.25 * (DeadV(j, i) + ESRailFactor * Dist(j, i).vfull) + 1.5 * ESFWS * Dist(j, i).vfull
+                DE_E_LS(j, i).Vumax = 1000 * (1.25 * (DeadV(j, i) + ESRailFactor * Dist(j, i).vfull) + 1.5 * ESFWS * Dist(j, i).vfull)
+                DE_E_LS(j, i).Vumin = 1000 * (1.25 * (DeadV(j, i) + ESRailFactor * Dist(j, i).vfull) + 1.5 * ESFWS * Dist(j, i).vfull)
 
                 DE_E_LS(j, i).Mspos = 1000 * (DeadM(j, i) + ESRailFactor * Dist(j, i).mfull + ESFWS * Dist(j, i).mfull)
                 DE_E_LS(j, i).Msneg = 1000 * (DeadM(j, i) + ESRailFactor * Dist(j, i).mfull + ESFWS * Dist(j, i).mfull)
