@@ -5,8 +5,8 @@
 Public Class LayoutTests
 
     ' A new two-span project of 30 ft spans and 15 in. flat slabs (with special vehicles SV(1) to
-    ' SV(svnum)), shown on the Reinforcing Layout page after its analysis.
-    Private Shared Function LayoutPage(Optional svnum As Integer = 0) As MainForm
+    ' SV(svnum)), shown on the Reinforcing Layout page (or another page) after its analysis.
+    Private Shared Function LayoutPage(Optional svnum As Integer = 0, Optional page As Integer = 7) As MainForm
         Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
         f.Show()
         NewVSlab()
@@ -18,7 +18,7 @@ Public Class LayoutTests
         Br.skew = 0
         IsAnalysisCurrent = False
         f.TabControl1.SelectedIndex = 6
-        f.TabControl1.SelectedIndex = 7
+        f.TabControl1.SelectedIndex = page
         f.InteriorStrip.PerformClick()
         f.IStripPic.Refresh()
         Return f
@@ -51,6 +51,20 @@ Public Class LayoutTests
             AssertProvidedMeetsRequired(ISBSCP, nISBSCP)
             AssertProvidedMeetsRequired(ESTSCP, nESTSCP)
             AssertProvidedMeetsRequired(ESBSCP, nESBSCP)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReportOpenedBeforeTheLayoutPageShowsTheLaidOutBars()
+        Dim f = LayoutPage(page:=9)
+        Try
+            Assert.False(Br.IsFirstPass)
+            Dim d = f.PdfViewer1.Document
+            ' The report lists the top cut bar as laid out: size, X1, X2.
+            Dim c = Br.ISTBcut(2)
+            Assert.Contains("#" & c.Bar & " " & strs12(c.X1) & " " & strs12(c.X2), String.Join(vbLf, Enumerable.Range(0, d.PageCount).Select(Function(p) d.GetPdfText(p))))
         Finally
             f.Close()
         End Try
