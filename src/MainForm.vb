@@ -101,6 +101,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub ProjectOpened()
         IsProjectChanged = False
+        IsAnalysisCurrent = False
         SaveToolStripButton.Enabled = True
         ShowProject()
     End Sub
@@ -110,6 +111,7 @@ Public Class MainForm
     ''' </summary>
     Friend Sub ProjectChanged()
         IsProjectChanged = True
+        IsAnalysisCurrent = False
     End Sub
 
     ''' <summary>
@@ -117,6 +119,8 @@ Public Class MainForm
     ''' </summary>
     Private Sub ShowProject()
         ShowDataPages()
+        ShowReinforcingLayout()
+        ShowSupportPage()
     End Sub
 
     Private Sub SaveToolStripButton_Click(sender As Object, e As EventArgs) Handles SaveToolStripButton.Click
@@ -829,15 +833,754 @@ Public Class MainForm
 #End Region
 
 #Region "Analysis run"
+    ''' <summary>
+    ''' True when the last move onto the Reinforcing Layout page ran the analysis afresh, so that
+    ''' the pages that follow (handled after TabControl1.Selecting) can build on new results.
+    ''' </summary>
+    Friend AnalysisJustRan As Boolean
+
+    ''' <summary>
+    ''' Moving on to the Reinforcing Layout page (index 7) runs the analysis when the project
+    ''' changed since the last run. When it cannot run, the user is told and stays on the page.
+    ''' </summary>
+    Private Sub AnalysisRun_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl1.Selecting
+        If e.TabPageIndex <> 7 Then Exit Sub
+        AnalysisJustRan = False
+        If IsAnalysisCurrent Then Exit Sub
+        If RunProjectAnalysis() Then AnalysisJustRan = True Else e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Runs the analysis with AnalysisBar showing its progress. Returns True when it ran, else
+    ''' shows the reason and returns False.
+    ''' </summary>
+    Friend Function RunProjectAnalysis() As Boolean
+        Dim msg As String
+        Cursor = Cursors.WaitCursor
+        msg = RunAnalysis(AnalysisBar)
+        Cursor = Cursors.Default
+        If msg <> "" Then
+            AnalysisBar.Value = 0
+            MessageBox.Show(msg, "Analysis Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
+        End If
+        Return True
+    End Function
 #End Region
 
 #Region "Reinforcing layout"
+    ''' <summary>
+    ''' The largest bar the layouts use before they narrow the spacing (mb of ResetBottomBars_I).
+    ''' </summary>
+    Private Const LayoutMaxBar As Integer = 8
+    Private LayoutZoom As Single = 1
+    ''' <summary>
+    ''' The spans (SpanKey) the bars were laid out for: bars laid out for other spans are laid out
+    ''' again.
+    ''' </summary>
+    Private LayoutSpans As String
+    ''' <summary>
+    ''' True while the check points and rating factors are those of the current analysis.
+    ''' </summary>
+    Private BarsChecked As Boolean
+
+    Private Sub ShowReinforcingLayout()
+        BarsChecked = False
+        InteriorStripLayout = True
+        LayoutZoom = 1
+        LayoutSpans = SpanKey()
+    End Sub
+
+    Private Function SpanKey() As String
+        Return String.Join(",", Br.l.Take(Br.nspans + 1))
+    End Function
+
+    ''' <summary>
+    ''' Leaving a page after a data change: the bars must be checked again with the next analysis.
+    ''' </summary>
+    Private Sub ReinforcingLayout_Deselecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl1.Deselecting
+        If Not IsAnalysisCurrent Then BarsChecked = False
+    End Sub
+
+    ''' <summary>
+    ''' On the Reinforcing Layout page, after AnalysisRun_Selecting (and on the Substructure and
+    ''' Report pages, after the analysis they run, before the report is made): a new analysis lays
+    ''' the bars out the first time (and when the spans changed), else keeps them, and checks them.
+    ''' </summary>
+    Private Sub ReinforcingLayout_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles TabControl1.Selected
+        If e.TabPageIndex < 7 Or Not IsAnalysisCurrent Then Exit Sub
+        If Not BarsChecked Then
+            If Br.IsFirstPass Or LayoutSpans <> SpanKey() Then
+                Cursor = Cursors.WaitCursor
+                ResetBottomBars_I(LayoutMaxBar)
+                ResetBottomBars_E(LayoutMaxBar)
+                ResetTopBars(True, LayoutMaxBar)
+                ResetTopBars(False, LayoutMaxBar)
+                Cursor = Cursors.Default
+                Br.IsFirstPass = False
+                LayoutSpans = SpanKey()
+                IsProjectChanged = True
+            End If
+            CheckBars()
+            BarsChecked = True
+        End If
+        If e.TabPageIndex <> 7 Then Exit Sub
+        ShowSpacing()
+        SetScroll()
+        IStripPic.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Section checks, then load rating, of both strips for the bars as they are.
+    ''' </summary>
+    Private Sub CheckBars()
+        For i = 1 To Br.nspans
+            SpanSegmentData_I(i)
+            SpanSegmentData_E(i)
+        Next
+        get_AsDist()
+        BottomSectionCheck_I()
+        TopSectionCheck_I()
+        BottomSectionCheck_E()
+        TopSectionCheck_E()
+        BottomRatingCheck_I()
+        TopRatingCheck_I()
+        BottomRatingCheck_E()
+        TopRatingCheck_E()
+    End Sub
+
+    ''' <summary>
+    ''' After every change of the bars: the checks run again and the picture is drawn again. The
+    ''' loads do not change with the bars, so the analysis stays current.
+    ''' </summary>
+    Private Sub BarsChanged()
+        CheckBars()
+        IsProjectChanged = True
+        ShowSpacing()
+        IStripPic.Invalidate()
+    End Sub
+
+    Private Function BarSpacing(ByVal top As Boolean) As Single
+        If top Then Return If(InteriorStripLayout, Br.ISTSpa, Br.ESTSpa)
+        Return If(InteriorStripLayout, Br.ISBspa, Br.ESBspa)
+    End Function
+
+    Private Sub ShowSpacing()
+        InteriorStrip.Checked = InteriorStripLayout
+        ExteriorStrip.Checked = Not InteriorStripLayout
+        TBarSpaButton.Text = "Top Bar Spacing = " & strs13(BarSpacing(True)) & """"
+        BBarSpaButton.Text = "Bottom Bar Spacing = " & strs13(BarSpacing(False)) & """"
+    End Sub
+
+    Private Sub Strip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InteriorStrip.Click, ExteriorStrip.Click
+        InteriorStripLayout = sender Is InteriorStrip
+        DesignDisplay.Visible = False
+        ShowSpacing()
+        IStripPic.Invalidate()
+    End Sub
+
+    Private Sub Zoom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomIn.Click, ZoomOut.Click
+        Dim f As Single = If(sender Is ZoomIn, 2, 0.5)
+        Dim v As Integer
+        If LayoutZoom * f < 1 Or LayoutZoom * f > 16 Then Exit Sub
+        ' The middle of the picture stays where it is.
+        v = CInt((IScroll.Value + IScroll.LargeChange / 2) * f - IScroll.LargeChange / 2)
+        LayoutZoom *= f
+        SetScroll()
+        IScroll.Value = Math.Max(0, Math.Min(v, IScroll.Maximum - IScroll.LargeChange + 1))
+        IStripPic.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' IScroll pans the zoomed bridge across the picture, less its 40 pixel margins.
+    ''' </summary>
+    Private Sub SetScroll()
+        Dim w As Integer = Math.Max(1, IStripPic.ClientSize.Width - 80)
+        IScroll.LargeChange = w
+        IScroll.Maximum = CInt(w * LayoutZoom) - 1
+        IScroll.Value = Math.Min(IScroll.Value, IScroll.Maximum - w + 1)
+    End Sub
+
+    Private Sub IStripPic_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles IStripPic.Resize
+        SetScroll()
+        IStripPic.Invalidate()
+    End Sub
+
+    Private Sub IScroll_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles IScroll.ValueChanged
+        IStripPic.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Feet from the left end of the bridge of point x of span i.
+    ''' </summary>
+    Private Function BridgeX(ByVal i As Integer, ByVal x As Single) As Single
+        For n = 1 To i - 1
+            x += Br.l(n)
+        Next
+        Return x
+    End Function
+
+    ''' <summary>
+    ''' The picture's x of a point bx feet from the left end of the bridge (Xsize pixels for the
+    ''' whole bridge, scrolled XLeft pixels).
+    ''' </summary>
+    Private Function SX(ByVal bx As Single) As Single
+        Return CSng(40 + bx * Xsize / bridgel - XLeft)
+    End Function
+
+    ''' <summary>
+    ''' The check points of the shown strip where the picture marks them: the top ones just above
+    ''' the slab (Ymin), the bottom ones just below it (Ymax); each with its span.
+    ''' </summary>
+    Private Function LayoutCheckPoints() As List(Of Tuple(Of PointF, Integer, SectionCheckPoint))
+        Dim pts As New List(Of Tuple(Of PointF, Integer, SectionCheckPoint))
+        Dim p(,) As SectionCheckPoint, n() As Integer
+        For t = 0 To 1
+            p = If(t = 0, If(InteriorStripLayout, ISTSCP, ESTSCP), If(InteriorStripLayout, ISBSCP, ESBSCP))
+            n = If(t = 0, If(InteriorStripLayout, nISTSCP, nESTSCP), If(InteriorStripLayout, nISBSCP, nESBSCP))
+            For i = 1 To Br.nspans
+                For j = 1 To n(i)
+                    pts.Add(Tuple.Create(New PointF(SX(BridgeX(i, p(i, j).X)), If(t = 0, Ymin - 8, Ymax + 8)), i, p(i, j)))
+                Next
+            Next
+        Next
+        Return pts
+    End Function
+
+    ''' <summary>
+    ''' Draws the shown strip: the slab profile from the section depths on its supports, the top
+    ''' bars above it and the bottom bars below it (main bars nearest, then splice bars, then cut
+    ''' bars), each with its size and the stations of its ends, and the check points (green where
+    ''' the provided steel and spacing suffice). Each bar keeps where it was drawn in AtX1, AtX2
+    ''' and AtY for the clicks.
+    ''' </summary>
+    Private Sub IStripPic_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles IStripPic.Paint
+        If Not IsAnalysisCurrent Or Br.nspans < 1 Or bridgel <= 0 Then Exit Sub
+        Dim g As Graphics = e.Graphics, f As New Font("Arial", 8)
+        Dim lane() As Integer = {20, 92, 68, 44, 68, 44}
+        Dim barPen() As Pen = {New Pen(Color.Blue, 2), New Pen(Color.DarkGreen, 2), New Pen(Color.Purple, 2)}
+        Dim b = StripBars(InteriorStripLayout)
+        Dim slab As New List(Of PointF), hmax As Single, s As String, ok As Boolean
+
+        Xsize = CInt((IStripPic.ClientSize.Width - 80) * LayoutZoom)
+        XLeft = IScroll.Value
+        For i = 1 To Br.nspans
+            For j = 0 To 14
+                hmax = Math.Max(hmax, SD(i, j).h)
+            Next
+        Next
+        Vscale = IStripPic.ClientSize.Height / 5 / hmax
+        Ymin = CInt((IStripPic.ClientSize.Height - hmax * Vscale) / 2)
+        Ymax = CInt(Ymin + hmax * Vscale)
+        g.DrawString(If(InteriorStripLayout, InteriorStrip.Text, ExteriorStrip.Text), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 8, 8)
+
+        For i = 1 To Br.nspans
+            For j = 0 To 14
+                slab.Add(New PointF(SX(BridgeX(i, SD(i, j).x)), Ymin + SD(i, j).h * Vscale))
+            Next
+            g.DrawString("Span " & i & " = " & strs12(Br.l(i)) & " Ft.", f, Brushes.Black, SX(BridgeX(i, Br.l(i) / 2)) - 35, Ymax + 114)
+        Next
+        g.FillPolygon(Brushes.Gainsboro, slab.Concat({New PointF(SX(bridgel), Ymin), New PointF(SX(0), Ymin)}).ToArray)
+        g.DrawPolygon(Pens.Black, slab.Concat({New PointF(SX(bridgel), Ymin), New PointF(SX(0), Ymin)}).ToArray)
+        For j = 0 To Br.nspans
+            Dim p = slab(Math.Min(15 * j, slab.Count - 1))
+            g.FillPolygon(Brushes.Black, {p, New PointF(p.X - 7, p.Y + 12), New PointF(p.X + 7, p.Y + 12)})
+        Next
+
+        For k = 0 To 11
+            For i = If(k < 6, 2, 1) To If(k < 6, Math.Max(2, Br.nspans), Br.nspans)
+                With b(k)(i)
+                    If .Bar > 0 Then
+                        ' A top bar's X1 lies on span i-1, and so does a left splice's X2.
+                        .AtX1 = SX(BridgeX(If(k < 4, i - 1, i), .X1))
+                        .AtX2 = SX(BridgeX(If(k = 2 Or k = 3, i - 1, i), .X2))
+                        .AtY = If(k < 6, Ymin - lane(k), Ymax + lane(k - 6))
+                        g.DrawLine(barPen(Math.Min(k Mod 6, 2)), .AtX1, .AtY, .AtX2, .AtY)
+                        g.DrawLine(barPen(Math.Min(k Mod 6, 2)), .AtX1, .AtY - 4, .AtX1, .AtY + 4)
+                        g.DrawLine(barPen(Math.Min(k Mod 6, 2)), .AtX2, .AtY - 4, .AtX2, .AtY + 4)
+                        g.DrawString("#" & .Bar, f, Brushes.Black, (.AtX1 + .AtX2) / 2 - 8, .AtY - 15)
+                        g.DrawString(strs12(.X1), f, Brushes.Black, .AtX1 + 2, .AtY + 1)
+                        s = strs12(.X2)
+                        g.DrawString(s, f, Brushes.Black, .AtX2 - g.MeasureString(s, f).Width - 2, .AtY + 1)
+                    End If
+                End With
+            Next
+        Next
+
+        ' A cut bar can end where the bars left just give the required area; 0.0001 sq. in. is
+        ' below the round-off of that equality.
+        For Each c In LayoutCheckPoints()
+            ok = c.Item3.AsP >= c.Item3.AsR - 0.0001 And (c.Item3.Smax <= 0 Or c.Item3.Sprov <= c.Item3.Smax)
+            g.FillEllipse(If(ok, Brushes.Green, Brushes.Red), c.Item1.X - 3, c.Item1.Y - 3, 6, 6)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' DesignDisplay shows the required and provided steel of the check point under the mouse.
+    ''' </summary>
+    Private Sub IStripPic_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles IStripPic.MouseMove
+        For Each c In LayoutCheckPoints()
+            If Math.Abs(e.X - c.Item1.X) <= 4 And Math.Abs(e.Y - c.Item1.Y) <= 6 Then
+                With c.Item3
+                    DesignDisplay.Text = "Span " & c.Item2 & " at " & strs12(.X) & " Ft." & vbCrLf &
+                        "As Required = " & strs12(.AsR) & " Sq. In." & vbCrLf & "As Provided = " & strs12(.AsP) & " Sq. In." &
+                        If(.Smax > 0, vbCrLf & "Bar Spacing = " & strs12(.Sprov) & " In., Max. = " & strs12(.Smax) & " In.", "")
+                End With
+                DesignDisplay.Location = New Point(Math.Max(0, Math.Min(e.X + 12, ISPanel.Width - DesignDisplay.Width)), e.Y + 12)
+                DesignDisplay.Visible = True
+                Exit Sub
+            End If
+        Next
+        DesignDisplay.Visible = False
+    End Sub
+
+    Private Sub IStripPic_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles IStripPic.MouseLeave
+        DesignDisplay.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' A click on a bar of the shown strip edits it: a main bar in Form9, a cut bar in Form1, a
+    ''' splice bar in Form5.
+    ''' </summary>
+    Friend Sub IStripPic_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles IStripPic.MouseClick
+        Dim b = StripBars(InteriorStripLayout)
+        For k = 0 To 11
+            For i = If(k < 6, 2, 1) To If(k < 6, Math.Max(2, Br.nspans), Br.nspans)
+                If b(k)(i).Bar > 0 AndAlso Math.Abs(e.Y - b(k)(i).AtY) <= 4 AndAlso e.X >= b(k)(i).AtX1 - 2 AndAlso e.X <= b(k)(i).AtX2 + 2 Then
+                    Select Case k Mod 6
+                        Case 0
+                            EditMainBar(b(k), i, k < 6)
+                        Case 1
+                            EditCutBar(b(k), i, k < 6)
+                        Case Else
+                            EditSpliceBar(b, k, i)
+                    End Select
+                    Exit Sub
+                End If
+            Next
+        Next
+    End Sub
+
+    Private Sub EditMainBar(ByVal bars() As V_Slab_5_Data.Reinforcing_5, ByVal i As Integer, ByVal top As Boolean)
+        Using f As New Form9
+            f.Text = If(top, "Edit Top Bar", "Edit Bottom Bar")
+            f.BarSize.SelectedIndex = bars(i).Bar - 4
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Or f.BarSize.SelectedIndex < 0 Or f.BarSize.SelectedIndex > 7 Then Exit Sub
+            bars(i).Bar = f.BarSize.SelectedIndex + 4
+        End Using
+        BarsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Form1 edits a cut bar over support i (top: X1 on span i-1, X2 on span i) or in span i; a
+    ''' new size gets its own extensions, as the layout gives them.
+    ''' </summary>
+    Private Sub EditCutBar(ByVal bars() As V_Slab_5_Data.Reinforcing_5, ByVal i As Integer, ByVal top As Boolean)
+        Dim DE(,,) As design_summary = If(InteriorStripLayout, DE_I, DE_E)
+        Dim bar As Integer = bars(i).Bar
+        Using f As New Form1
+            f.isTop = If(top, -1, 0)
+            f.isIS = If(InteriorStripLayout, -1, 0)
+            f.i = i
+            f.Text = "Edit Cut Bar - " & If(top, "SUPPORT #", "SPAN #") & i
+            f.SLabel.Text = "from Left Support of Span #" & If(top, i - 1, i)
+            f.ELabel.Text = "from Left Support of Span #" & i
+            f.BarSize.SelectedIndex = bar - 4
+            f.StartCut.Text = strs13(bars(i).X1)
+            f.EndCut.Text = strs13(bars(i).X2)
+            f.RebarEff.Value = bars(i).Reff
+            f.BarL.Text = "Bar Length =" & strs33(bars(i).L) & " Ft."
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Then Exit Sub
+            If f.BarSize.SelectedIndex >= 0 And f.BarSize.SelectedIndex < 8 Then bars(i).Bar = f.BarSize.SelectedIndex + 4
+            bars(i).X1 = Val(f.StartCut.Text)
+            bars(i).X2 = Val(f.EndCut.Text)
+            bars(i).Reff = f.RebarEff.Value
+        End Using
+        bars(i).L = BarLength(bars(i), top, i)
+        If bars(i).Bar <> bar And top Then
+            bars(i).ext1 = get_negext(i - 1, DE(bars(i).Bar - 4, i - 1, 7).dneg, bardia(bars(i).Bar))
+            bars(i).ext2 = get_negext(i, DE(bars(i).Bar - 4, i, 7).dneg, bardia(bars(i).Bar))
+        ElseIf bars(i).Bar <> bar Then
+            bars(i).ext1 = get_posext(i, DE(bars(i).Bar - 4, i, 7).dpos, bardia(bars(i).Bar))
+            bars(i).ext2 = bars(i).ext1
+        End If
+        BarsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Form5 edits splice bar k (StripBars order) of support or span i, or deletes it (an outer
+    ''' splice L1 or R1 then takes the inner one's place); ChainBars places the chain again. Its
+    ''' laps must fit: an outer bar's lap within what the inner bar has left past its own lap
+    ''' (DialogReturnFlag 1 on entry), an inner bar's own lap within its length past the outer
+    ''' bar's lap.
+    ''' </summary>
+    Private Sub EditSpliceBar(ByVal b As V_Slab_5_Data.Reinforcing_5()(), ByVal k As Integer, ByVal i As Integer)
+        Dim top As Boolean = k < 6
+        Dim outer As Boolean = k Mod 2 = 0
+        Dim mate() As V_Slab_5_Data.Reinforcing_5 = b(If(outer, k + 1, k - 1))
+        Using f As New Form5
+            f.IsTopBar = If(top, -1, 0)
+            f.DialogReturnFlag = If(outer And mate(i).Bar > 0, 1, 0)
+            SpliceL = If(outer, If(mate(i).Bar > 0, mate(i).L - mate(i).Splice, 0), mate(i).Splice)
+            ' The longest stock reinforcing bar, 60 ft.
+            MaxBarLength = 60
+            f.Text = "Edit Splice Bar - " & If(top, "SUPPORT #", "SPAN #") & i
+            For n = 4 To 11
+                f.LdSpliceTable.Rows.Add("#" & n, Br.SpliceTop(n), Br.SpliceBottom(n))
+            Next
+            f.BarSize.SelectedIndex = b(k)(i).Bar - 4
+            f.RebarEff.Value = b(k)(i).Reff
+            f.BarLength.Text = strs13(b(k)(i).L)
+            f.SpliceLength.Text = strs13(b(k)(i).Splice)
+            f.ShowDialog(Me)
+            Select Case f.DialogReturnFlag
+                Case 1
+                    If f.BarSize.SelectedIndex >= 0 And f.BarSize.SelectedIndex < 8 Then b(k)(i).Bar = f.BarSize.SelectedIndex + 4
+                    b(k)(i).Reff = f.RebarEff.Value
+                    b(k)(i).L = Val(f.BarLength.Text)
+                    b(k)(i).Splice = Val(f.SpliceLength.Text)
+                Case 2
+                    If outer And mate(i).Bar > 0 Then
+                        b(k)(i) = mate(i)
+                        mate(i).Bar = 0
+                    Else
+                        b(k)(i).Bar = 0
+                    End If
+                Case Else
+                    Exit Sub
+            End Select
+        End Using
+        ChainBars(b, top, i)
+        BarsChanged()
+    End Sub
+
+    Private Sub BarSpaButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBarSpaButton.Click, BBarSpaButton.Click
+        Dim top As Boolean = sender Is TBarSpaButton
+        Dim spa As Single
+        Using f As New Form7
+            f.Text = CType(sender, ToolStripButton).ToolTipText
+            f.BarSpa.Text = strs13(BarSpacing(top))
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Then Exit Sub
+            spa = Val(f.BarSpa.Text)
+        End Using
+        If top And InteriorStripLayout Then
+            Br.ISTSpa = spa
+        ElseIf top Then
+            Br.ESTSpa = spa
+        ElseIf InteriorStripLayout Then
+            Br.ISBspa = spa
+        Else
+            Br.ESBspa = spa
+        End If
+        BarsChanged()
+    End Sub
+
+    Private Sub CopyBars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyBars.Click, MirrorBars.Click
+        Dim top As Boolean, fr, t As Integer
+        Using f As New Form8
+            f.IsCopy = If(sender Is CopyBars, -1, 0)
+            f.ShowDialog(Me)
+            If f.DialogReturnFlag <> 1 Then Exit Sub
+            top = f.TopBars.Checked
+            fr = CInt(f.FromHere.Value)
+            t = CInt(f.ToHere.Value)
+        End Using
+        CopyStripBars(StripBars(InteriorStripLayout), top, fr, t, sender Is CopyBars)
+        BarsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Copies, or mirrors left for right, the top bars of support fr onto support t, or the bottom
+    ''' bars of span fr onto span t: the sizes, lengths and laps of the main and splice bars, which
+    ''' ChainBars places, and the cut bar at the same distances from the support (top) or from the
+    ''' ends of the span.
+    ''' </summary>
+    Private Sub CopyStripBars(ByVal b As V_Slab_5_Data.Reinforcing_5()(), ByVal top As Boolean, ByVal fr As Integer, ByVal t As Integer, ByVal copy As Boolean)
+        Dim m As Integer = If(top, 0, 6)
+        Dim dest() As Integer = If(copy, {0, 1, 2, 3, 4, 5}, {0, 1, 4, 5, 2, 3})
+        Dim c As V_Slab_5_Data.Reinforcing_5 = b(m + 1)(fr)
+        Dim x1 As Single = c.X1
+        For k = 0 To 5
+            If k <> 1 Then b(m + dest(k))(t) = b(m + k)(fr)
+        Next
+        ChainBars(b, top, t)
+        If top Then
+            c.X1 = Br.l(t - 1) - If(copy, Br.l(fr - 1) - x1, c.X2)
+            If Not copy Then c.X2 = Br.l(fr - 1) - x1
+        ElseIf Not copy Then
+            c.X1 = Br.l(t) - c.X2
+            c.X2 = Br.l(t) - x1
+        End If
+        If Not copy Then
+            x1 = c.ext1
+            c.ext1 = c.ext2
+            c.ext2 = x1
+        End If
+        c.L = BarLength(c, top, t)
+        b(m + 1)(t) = c
+    End Sub
+
+    Private Sub InteriorToExterior_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InteriorToExterior.Click, ExteriorToInterior.Click
+        Dim toES As Boolean = sender Is InteriorToExterior
+        Dim src = StripBars(toES), dst = StripBars(Not toES)
+        If MessageBox.Show("This will Overwrite the " & If(toES, "Exterior", "Interior") & " Strip Reinforcing Layout. Do you Want to Continue?", "Overwrite Reinforcing Layout Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+        For k = 0 To 11
+            Array.Copy(src(k), dst(k), src(k).Length)
+        Next
+        If toES Then
+            Br.ESTSpa = Br.ISTSpa
+            Br.ESBspa = Br.ISBspa
+        Else
+            Br.ISTSpa = Br.ESTSpa
+            Br.ISBspa = Br.ESBspa
+        End If
+        BarsChanged()
+    End Sub
+
+    Private Sub ResetBars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetTop.Click, ResetBottom.Click
+        Cursor = Cursors.WaitCursor
+        If sender Is ResetTop Then
+            ResetTopBars(InteriorStripLayout, LayoutMaxBar)
+        ElseIf InteriorStripLayout Then
+            ResetBottomBars_I(LayoutMaxBar)
+        Else
+            ResetBottomBars_E(LayoutMaxBar)
+        End If
+        Cursor = Cursors.Default
+        BarsChanged()
+    End Sub
 #End Region
 
 #Region "Substructure design"
+    Private ShowingSupport As Boolean
+
+    ''' <summary>
+    ''' The Substructure Design page (index 8) needs the analysis' reactions: when the project
+    ''' changed since the last run, moving onto it runs the analysis first, and when that cannot
+    ''' run the user stays where he was.
+    ''' </summary>
+    Private Sub SupportPage_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl1.Selecting
+        If e.TabPageIndex <> 8 Then Exit Sub
+        If Not IsAnalysisCurrent AndAlso Not RunProjectAnalysis() Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        ShowSupport()
+    End Sub
+
+    ''' <summary>
+    ''' A new or opened project starts the page at support 1.
+    ''' </summary>
+    Private Sub ShowSupportPage()
+        ' Mono draws no text in this bordered, padded label with the default text rendering.
+        PileLayout.UseCompatibleTextRendering = True
+        SupportDesign = 1
+        ShowSupport()
+    End Sub
+
+    ''' <summary>
+    ''' Shows support SupportDesign. With a current analysis its cap depths, pile layout and pile
+    ''' loads are found afresh first.
+    ''' </summary>
+    Private Sub ShowSupport()
+        If SupportDesign < 1 Or SupportDesign > Br.nspans + 1 Then SupportDesign = 1
+        Dim s As Integer = SupportDesign
+        If IsAnalysisCurrent Then
+            FindCapDepths(s)
+            GetPileSpa(s)
+            getPileLoads(s)
+        End If
+        ShowingSupport = True
+        TextBox27.Text = Str(Support(s).Bpos)
+        TextBox30.Text = Str(Support(s).Bneg)
+        TextBox28.Text = Str(Support(s).Tcentroid)
+        TextBox29.Text = Str(Support(s).Bcentroid)
+        TextBox31.Text = Str(Support(s).CapDrop)
+        TextBox32.Text = Str(Support(s).PavementDL)
+        TextBox33.Text = Str(Support(s).MinOH)
+        ShearB.Text = Str(Support(s).Bv)
+        Sheard.Text = Str(Support(s).dv)
+        If Support(s).UseFb Then UseBMin.Checked = True Else EnterB.Checked = True
+        If Support(s).UseFd Then UseDMin.Checked = True Else EnterD.Checked = True
+        If Support(s).IsCap Then CapType.Checked = True Else WallType.Checked = True
+        If Support(s).IsCap Then SBox1.Image = SBox2.Image Else SBox1.Image = SBox3.Image
+        UseDynamic.Checked = Support(s).UseDynamic
+        PileFt.SelectedIndex = PileFt.Items.IndexOf(CStr(Support(s).PileSpaFt))
+        PileIn.SelectedIndex = PileIn.Items.IndexOf(CStr(Support(s).PileSpaIn))
+        ShowingSupport = False
+        Label53.Text = "d [+] = " & Format(Support(s).dpos, "0.00") & " Inches"
+        Label54.Text = "d [-] = " & Format(Support(s).dneg, "0.00") & " Inches"
+        PileLayout.Text = Support(s).nSpa & " Spaces @ " & Support(s).PileSpaFt & "'-" & Support(s).PileSpaIn & """,  Overhangs " & Format(Support(s).Overhang, "0.00") & "'"
+        ExtPileLoad.Text = Format(Support(s).ExtPile, "0.00") & " Kips"
+        IntPileLoad.Text = Format(Support(s).IntPile, "0.00") & " Kips"
+        MinPileLoad.Text = Format(Support(s).Uplift, "0.00") & " Kips"
+        If Support(s).IsDesigned Then
+            SubDesigned.Text = "SUPPORT #" & s & " DESIGN ACCEPTED"
+            SubDesigned.ForeColor = Color.Green
+        Else
+            SubDesigned.Text = "SUPPORT #" & s & " DESIGN NOT ACCEPTED"
+            SubDesigned.ForeColor = Color.Red
+        End If
+        PrevSupport.Enabled = s > 1
+        NextSupport.Enabled = s < Br.nspans + 1
+    End Sub
+
+    ''' <summary>
+    ''' The cap is CapDrop deeper than the slab over the support (h as DesignCap takes it); d[+]
+    ''' reaches the bottom steel and d[-] the top steel.
+    ''' </summary>
+    Private Sub FindCapDepths(ByVal s As Integer)
+        Dim h As Single
+        If s = 1 Then
+            h = Support(s).CapDrop + Br.tslab(1)
+        ElseIf s = Br.nspans + 1 Then
+            h = Support(s).CapDrop + Br.tslab(Br.nspans)
+        Else
+            h = Support(s).CapDrop + SD(s, 0).h
+        End If
+        Support(s).dpos = h - Support(s).Bcentroid
+        Support(s).dneg = h - Support(s).Tcentroid
+    End Sub
+
+    ''' <summary>
+    ''' A change of the shown support: the project must be saved again and the support's design
+    ''' accepted again. The superstructure analysis does not read the supports.
+    ''' </summary>
+    Private Sub SupportChanged()
+        IsProjectChanged = True
+        Support(SupportDesign).IsDesigned = False
+        ShowSupport()
+    End Sub
+
+    Private Sub SupportBox_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBox27.Validating, TextBox28.Validating, TextBox29.Validating, TextBox30.Validating, TextBox31.Validating, TextBox32.Validating, TextBox33.Validating, ShearB.Validating, Sheard.Validating
+        Dim box As TextBox = CType(sender, TextBox)
+        Dim v, old As Single
+        Try
+            v = Val(box.Text)
+            With Support(SupportDesign)
+                Select Case box.Name
+                    Case "TextBox27" : old = .Bpos : .Bpos = v
+                    Case "TextBox30" : old = .Bneg : .Bneg = v
+                    Case "TextBox28" : old = .Tcentroid : .Tcentroid = v
+                    Case "TextBox29" : old = .Bcentroid : .Bcentroid = v
+                    Case "TextBox31" : old = .CapDrop : .CapDrop = v
+                    Case "TextBox32" : old = .PavementDL : .PavementDL = v
+                    Case "TextBox33" : old = .MinOH : .MinOH = v
+                    Case "ShearB" : old = .Bv : .Bv = v
+                    Case "Sheard" : old = .dv : .dv = v
+                    Case Else : Exit Sub
+                End Select
+            End With
+            box.Text = Str(v)
+            If v <> old Then SupportChanged()
+        Catch
+            MessageBox.Show("Entry Error, Please Revise Entry", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            box.Select()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The toolbar's buttons take no focus, so a click does not validate the box being typed in:
+    ''' this lands its entry first.
+    ''' </summary>
+    Private Sub LandSupportEntry()
+        If TypeOf ActiveControl Is TextBox Then SupportBox_Validating(ActiveControl, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' The radios, the check box and the pile spacing lists are read together into the shown
+    ''' support. Showing a support sets them without this.
+    ''' </summary>
+    Private Sub SupportChoice_Changed(sender As Object, e As EventArgs) Handles UseBMin.CheckedChanged, UseDMin.CheckedChanged, CapType.CheckedChanged, UseDynamic.CheckedChanged, PileFt.SelectedIndexChanged, PileIn.SelectedIndexChanged
+        If ShowingSupport Or SupportDesign < 1 Then Exit Sub
+        Try
+            With Support(SupportDesign)
+                .UseFb = UseBMin.Checked
+                .UseFd = UseDMin.Checked
+                .IsCap = CapType.Checked
+                .UseDynamic = UseDynamic.Checked
+                .PileSpaFt = CInt(Val(PileFt.Text))
+                .PileSpaIn = CInt(Val(PileIn.Text))
+            End With
+            SupportChanged()
+        Catch
+            MessageBox.Show("Entry Error, Please Revise Entry", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub PrevSupport_Click(sender As Object, e As EventArgs) Handles PrevSupport.Click
+        LandSupportEntry()
+        If SupportDesign > 1 Then SupportDesign -= 1
+        ShowSupport()
+    End Sub
+
+    Private Sub NextSupport_Click(sender As Object, e As EventArgs) Handles NextSupport.Click
+        LandSupportEntry()
+        If SupportDesign < Br.nspans + 1 Then SupportDesign += 1
+        ShowSupport()
+    End Sub
+
+    ''' <summary>
+    ''' A cap is designed (DesignCap) and accepted only when its steel is tension controlled; a
+    ''' wall support is accepted with its pile loads.
+    ''' </summary>
+    Private Sub AcceptDesign_Click(sender As Object, e As EventArgs) Handles AcceptDesign.Click
+        LandSupportEntry()
+        Dim s As Integer = SupportDesign
+        If Support(s).IsCap AndAlso Not DesignCap(s) Then
+            MessageBox.Show("The Cap Steel Strain is Less Than 0.005 (Not Tension Controlled), Please Revise the Cap Dimensions or Pile Spacing", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        Support(s).IsDesigned = True
+        IsProjectChanged = True
+        ShowSupport()
+    End Sub
+
+    Private Sub CopySupport_Click(sender As Object, e As EventArgs) Handles CopySupport.Click
+        LandSupportEntry()
+        Using frm As New Form10
+            frm.FromHere.Maximum = Br.nspans + 1
+            frm.ToHere.Maximum = Br.nspans + 1
+            frm.ShowDialog()
+            If frm.DialogReturnFlag <> 1 Then Exit Sub
+            SupportDesign = CInt(frm.ToHere.Value)
+            Support(SupportDesign) = Support(CInt(frm.FromHere.Value))
+        End Using
+        SupportChanged()
+    End Sub
+
+    Private Sub SetDefaultValues_Click(sender As Object, e As EventArgs) Handles SetDefaultValues.Click
+        Using frm As New DVSubstr
+            frm.ShowDialog()
+        End Using
+    End Sub
 #End Region
 
 #Region "Report"
+    ''' <summary>
+    ''' The report needs the analysis: opening the Report Page (index 9) runs it when the project
+    ''' changed since the last run. When it cannot run, the user is told and stays on the page.
+    ''' </summary>
+    Private Sub Report_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl1.Selecting
+        If e.TabPageIndex <> 9 Then Exit Sub
+        If Not IsAnalysisCurrent AndAlso Not RunProjectAnalysis() Then e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Every visit of the Report Page shows the report of the project and print options as they
+    ''' are now.
+    ''' </summary>
+    Private Sub Report_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles TabControl1.Selected
+        If e.TabPageIndex <> 9 Then Exit Sub
+        Dim old As PdfiumViewer.PdfDocument = PdfViewer1.Document
+        Cursor = Cursors.WaitCursor
+        PdfViewer1.Document = PdfiumViewer.PdfDocument.Load(ReportPdf())
+        Cursor = Cursors.Default
+        If old IsNot Nothing Then old.Dispose()
+    End Sub
 #End Region
 
 End Class
