@@ -739,6 +739,9 @@ Public Class MainForm
             LamdarcTop.Rows(0).Cells(bar - 3).Value = strs12(CoverFactor(bar, Br.ucc, Math.Min(Br.ISTSpa, Br.ESTSpa)))
             LamdarcBot.Rows(0).Cells(bar - 3).Value = strs12(CoverFactor(bar, Br.lcc, Math.Min(Br.ISBspa, Br.ESBspa)))
         Next
+        LdSpliceTable.ClearSelection()
+        LamdarcTop.ClearSelection()
+        LamdarcBot.ClearSelection()
         TopLd.ReadOnly = Not Br.UserDevelopment
         TopSplice.ReadOnly = Not Br.UserDevelopment
         BottomLd.ReadOnly = Not Br.UserDevelopment

@@ -617,10 +617,10 @@ Partial Module Module1
         ''' <summary>
         ''' LdTop, SpliceTop, LdBottom and SpliceBottom each hold 13 entries, indices 0 to 12.
         ''' </summary>
-        Public LdTop(12) As Single 'half of the development length from the support line the top bars are located(first bar is at 3 inches so for distances use the value-0.25")
-        Public SpliceTop(12) As Single 'half of the splice length from the development length; splicing location is where this value passes 0.
-        Public LdBottom(12) As Single 'half of the development length from the support line the bottom bars are located(first bar is at 3 inches so for distances use the value-0.25")
-        Public SpliceBottom(12) As Single 'half of the splice length from the development length; splicing location is where this value passes 0.
+        Public LdTop(12) As Single 'development length (ft.) of a top bar of each size: the Ld GetTB_Ld gives the cut bars
+        Public SpliceTop(12) As Single 'lap splice length (ft.) of a top bar of each size: the table value a splice is checked against
+        Public LdBottom(12) As Single 'development length (ft.) of a bottom bar of each size: the Ld GetBB_Ld gives the cut bars
+        Public SpliceBottom(12) As Single 'lap splice length (ft.) of a bottom bar of each size: the table value a splice is checked against
 
         Public ReadOnly Property Ec() As Single
             Get
