@@ -128,6 +128,8 @@ Public Class MainForm
     End Sub
 
     Private Function SaveProject() As Integer
+        ' The toolbar takes no focus: the entry being typed is landed first.
+        ValidateChildren()
         Dim r As Integer = SaveVSlab()
         If r = 1 Then
             IsProjectChanged = False
@@ -160,6 +162,7 @@ Public Class MainForm
     End Sub
 
     Private Sub ExitTool_Click(sender As Object, e As EventArgs) Handles ExitTool.Click
+        ValidateChildren()
         If IsProjectChanged Then
             Select Case MessageBox.Show("Do you want to Save Project Input?", "V Slab", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case DialogResult.Cancel
@@ -934,9 +937,11 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Section checks, then load rating, of both strips for the bars as they are.
+    ''' Section checks, then load rating, of both strips for the bars as they are, with the
+    ''' development table of their spacings.
     ''' </summary>
     Private Sub CheckBars()
+        CalculateLdSplice()
         For i = 1 To Br.nspans
             SpanSegmentData_I(i)
             SpanSegmentData_E(i)

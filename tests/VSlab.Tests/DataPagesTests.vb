@@ -149,9 +149,10 @@ Public Class DataPagesTests
             Answering(Sub() f.Button8.PerformClick(),
                       Sub(d As Form)
                           Dim dv As DVDevelopment = d
-                          Answering(Sub() dv.Button3.PerformClick(), Sub(m As Form) Press(m, "Yes"))
+                          dv.Button3.PerformClick()
                           dv.Button1.PerformClick()
-                      End Sub)
+                      End Sub,
+                      Sub(m As Form) Press(m, "Yes"))
             ReadLdSpliceTable()
             Assert.Equal(4.5F, LdSplice(5, 2))
 

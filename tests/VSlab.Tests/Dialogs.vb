@@ -2,7 +2,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Answers the modal dialogs that a test's action opens. A WinForms timer hands each new modal
-''' form to the next answer in turn; the texts of the message boxes seen are returned.
+''' form to the next answer in turn (by default OK is pressed); the texts of the message boxes
+''' seen are returned.
 ''' </summary>
 Friend Module Dialogs
 
@@ -17,12 +18,13 @@ Friend Module Dialogs
                     If d.Modal AndAlso d.Visible AndAlso Not handled.Contains(d) Then
                         handled.Add(d)
                         seen.Add(MessageText(d))
-                        If nextAnswer < answers.Length Then
-                            answers(nextAnswer)(d)
-                            nextAnswer += 1
-                        Else
-                            Press(d, "OK")
-                        End If
+                        ' Answered from the dialog's own message loop, so that a dialog the
+                        ' answer opens is answered in its turn.
+                        Dim answer As Action(Of Form) = Sub(x) Press(x, "OK")
+                        If nextAnswer < answers.Length Then answer = answers(nextAnswer)
+                        nextAnswer += 1
+                        Dim dialog As Form = d
+                        d.BeginInvoke(Sub() answer(dialog))
                     End If
                 Next
             End Sub

@@ -117,10 +117,11 @@ Public Class LayoutTests
             f.IStripPic.Refresh()
             Dim r = Br.ISBBspliceR1(1)
             Dim click As New MouseEventArgs(MouseButtons.Left, 1, CInt((r.AtX1 + r.AtX2) / 2), CInt(r.AtY), 0)
+            ' The 2 ft lap is shorter than the table's splice: its warning is answered Yes.
             Answering(Sub() f.IStripPic_MouseClick(f.IStripPic, click), Sub(d)
                                                                            CType(d, Form5).BarLength.Text = "12"
                                                                            Press(d, "Ok")
-                                                                       End Sub)
+                                                                       End Sub, Sub(m) Press(m, "Yes"))
             Assert.Equal(18, Br.ISBBspliceR1(1).X1)
             Assert.Equal(20, Br.ISBBMain(1).X2)
             Assert.Contains(Enumerable.Range(1, nISBSCP(1)).Select(Function(j) ISBSCP(1, j).X), Function(x) x = 20)
@@ -141,12 +142,10 @@ Public Class LayoutTests
             Dim spa = Br.ISTSpa
             Dim seen = Answering(Sub() f.TBarSpaButton.PerformClick(),
                                  Sub(d)
-                                     ' Ok, its warning answered, then Cancel, once this answer is done.
+                                     ' Ok, its warning answered, then Cancel.
                                      CType(d, Form7).BarSpa.Text = "20"
-                                     d.BeginInvoke(Sub()
-                                                       Press(d, "Ok")
-                                                       Press(d, "Cancel")
-                                                   End Sub)
+                                     Press(d, "Ok")
+                                     Press(d, "Cancel")
                                  End Sub)
             Assert.Equal("Bar Spacing must be Between 1 Inch and 18 Inches", seen(1))
             Assert.Equal(spa, Br.ISTSpa)

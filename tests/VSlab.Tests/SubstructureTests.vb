@@ -135,7 +135,7 @@ Public Class SubstructureTests
                                      most = frm.ToHere.Maximum
                                      frm.FromHere.Value = 1 : frm.ToHere.Value = 3
                                      ' Ok asks again with a message box: answered by the next turn.
-                                     frm.BeginInvoke(New Action(AddressOf frm.Ok.PerformClick))
+                                     frm.Ok.PerformClick()
                                  End Sub,
                                  Sub(d As Form) Press(d, "Yes"))
             Assert.Equal(3D, most)
