@@ -15,9 +15,9 @@ Public Class Form4
         If SVDes.Text = "" Then Warning4("Special Vehicle Description Required") : SVDes.Select() : Exit Sub
 
         ' Axle 1 has no distance box. It sits at the 0.0 origin shown in Label2, and every other
-        ' distance is measured from it. So rows start at 2, and row 2 compares against
+        ' distance is measured from it, so only its load is checked, and row 2 compares against
         ' TSV.wdist(1).
-        For i = 2 To CInt(SVAxles.Value)
+        For i = 1 To CInt(SVAxles.Value)
             Select Case i
                 Case 1
                     If SVP1.Text = "" Then Warning4("Entry Required") : SVP1.Select() : Exit Sub
@@ -88,7 +88,7 @@ Public Class Form4
                 End Select
                 Exit Sub
             End If
-            If TSV.wdist(i) < 1 Or TSV.wdist(i) > 100 Then
+            If i > 1 AndAlso (TSV.wdist(i) < 1 Or TSV.wdist(i) > 100) Then
                 dWarning()
                 Select Case i
                     Case 2
@@ -118,7 +118,7 @@ Public Class Form4
             End If
             ' Distances are measured from axle 1, so they must rise strictly. For example, 14, 28,
             ' 32 passes; 14, 14 stops at the second 14, and so does 14, 10.
-            If TSV.wdist(i) <= TSV.wdist(i - 1) Then
+            If i > 1 AndAlso TSV.wdist(i) <= TSV.wdist(i - 1) Then
                 Warning4("Wheel Distance Must Be Greater Than Previous Wheel")
                 Select Case i
                     Case 2

@@ -473,7 +473,6 @@ Partial Class MainForm
         '
         Me.DE_rfactor.AutoSize = True
         Me.DE_rfactor.Checked = My.MySettings.Default.Use_rfactor
-        Me.DE_rfactor.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Use_rfactor", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DE_rfactor.ForeColor = System.Drawing.SystemColors.ControlText
         Me.DE_rfactor.Location = New System.Drawing.Point(32, 70)
         Me.DE_rfactor.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
