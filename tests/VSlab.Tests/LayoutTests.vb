@@ -198,6 +198,7 @@ Public Class LayoutTests
         Finally
             f.Close()
             SV(1) = Nothing
+            Br.SVnum = 0
         End Try
     End Sub
 
