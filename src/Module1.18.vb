@@ -306,17 +306,16 @@ Partial Module Module1
         ' Top bars are kept per support s, from span s-1 to span s; each X is measured from the
         ' left support of the span it lies in.
         For strip = 0 To 1
-            Dim top = If(strip = 0, {Br.ISTBMain, Br.ISTBcut, Br.ISTBspliceL1, Br.ISTBspliceL2, Br.ISTBspliceR1, Br.ISTBspliceR2}, {Br.ESTBMain, Br.ESTBcut, Br.ESTBspliceL1, Br.ESTBspliceL2, Br.ESTBspliceR1, Br.ESTBspliceR2})
-            Dim bot = If(strip = 0, {Br.ISBBMain, Br.ISBBcut, Br.ISBBspliceL1, Br.ISBBspliceL2, Br.ISBBspliceR1, Br.ISBBspliceR2}, {Br.ESBBMain, Br.ESBBcut, Br.ESBBspliceL1, Br.ESBBspliceL2, Br.ESBBspliceR1, Br.ESBBspliceR2})
+            Dim b = StripBars(strip = 0)
             rows = New List(Of String())
             For s = 2 To Math.Max(2, Br.nspans)
                 For k = 0 To 5
-                    If top(k)(s).Bar > 0 Then rows.Add(BarRow("Top, Support #" & s & ", " & names(k), top(k)(s)))
+                    If b(k)(s).Bar > 0 Then rows.Add(BarRow("Top, Support #" & s & ", " & names(k), b(k)(s)))
                 Next
             Next
             For s = 1 To Br.nspans
                 For k = 0 To 5
-                    If bot(k)(s).Bar > 0 Then rows.Add(BarRow("Bottom, Span #" & s & ", " & names(k), bot(k)(s)))
+                    If b(k + 6)(s).Bar > 0 Then rows.Add(BarRow("Bottom, Span #" & s & ", " & names(k), b(k + 6)(s)))
                 Next
             Next
             RptHeading(1, "Reinforcing Bars, " & StripName(strip))
