@@ -820,13 +820,7 @@ Public Class MainForm
     End Sub
 
     Private Sub DeftoCurTable_Click(sender As Object, e As EventArgs) Handles DeftoCurTable.Click
-        ReadLdSpliceTable()
-        For i = 4 To 11
-            Br.LdTop(i) = LdSplice(i, 0)
-            Br.SpliceTop(i) = LdSplice(i, 1)
-            Br.LdBottom(i) = LdSplice(i, 2)
-            Br.SpliceBottom(i) = LdSplice(i, 3)
-        Next
+        DefaultLdSpliceTable()
         CalculateLdSplice()
         ProjectChanged()
     End Sub

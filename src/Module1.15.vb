@@ -452,6 +452,19 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' The project takes the stored default development and splice table.
+    ''' </summary>
+    Public Sub DefaultLdSpliceTable()
+        ReadLdSpliceTable()
+        For i = 4 To 11
+            Br.LdTop(i) = LdSplice(i, 0)
+            Br.SpliceTop(i) = LdSplice(i, 1)
+            Br.LdBottom(i) = LdSplice(i, 2)
+            Br.SpliceBottom(i) = LdSplice(i, 3)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' A new project from the stored default values: every field a DV form edits takes its
     ''' setting, the supports take DVSubstr's, and there are no special vehicles.
     ''' </summary>
@@ -493,13 +506,7 @@ Partial Module Module1
         Br.LdBarEnd = My.Settings.LdBarEnd
         Br.TopSpliceA = My.Settings.TopSpliceA
         Br.BotSpliceA = My.Settings.BotSpliceA
-        ReadLdSpliceTable()
-        For i = 4 To 11
-            Br.LdTop(i) = LdSplice(i, 0)
-            Br.SpliceTop(i) = LdSplice(i, 1)
-            Br.LdBottom(i) = LdSplice(i, 2)
-            Br.SpliceBottom(i) = LdSplice(i, 3)
-        Next
+        DefaultLdSpliceTable()
 
         Br.rail = My.Settings.Rail
         Br.RailBar = My.Settings.RailBar
