@@ -758,7 +758,14 @@ Partial Module Module1
         If Br.nspans < 1 Then Return "The Bridge Must Have at Least One Span, Please Revise the Bridge Data"
         For n = 1 To Br.nspans
             If Br.l(n) <= 0 Then Return "Span " & n & " Length Must be Greater Than 0 Feet, Please Revise the Bridge Data"
+            If Br.tslab(n) <= 0 Then Return "Span " & n & " Slab Depth Must be Greater Than 0 Inches, Please Revise the Slab Data"
         Next n
+        ' The haunches of supports 2 to nspans need a depth and transition lengths.
+        If Br.slabtype > 1 Then
+            For n = 2 To Br.nspans
+                If Br.sslab(n) <= 0 Or Br.transL(n) <= 0 Or Br.transR(n) <= 0 Then Return "Support " & n & " Haunch Depth and Transition Lengths Must be Greater Than 0, Please Revise the Slab Data"
+            Next n
+        End If
         ShowProgress(bar, 5)
         structuremodel()
         findinfluence()

@@ -98,27 +98,22 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub SpanOfNoLengthIsToldInsteadOfRun()
+    Public Sub InputTheAnalysisCannotTakeIsToldInsteadOfRun()
         Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
-        Dim shown As String = ""
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each w As Form In Application.OpenForms
-                                   If w.Text = "Analysis Warning" Then shown = w.Text : w.Close() : t.Stop() : Exit For
-                               Next
-                           End Sub
         f.Show()
         Try
             NewProject(15, 30, 0)
-            Assert.Equal("Span 2 Length Must be Greater Than 0 Feet, Please Revise the Bridge Data", RunAnalysis())
+            Dim msg As String = "Span 2 Length Must be Greater Than 0 Feet, Please Revise the Bridge Data"
+            Assert.Equal(msg, RunAnalysis())
             f.TabControl1.SelectedIndex = 1
-            t.Start()
-            f.TabControl1.SelectedIndex = 7
+            Dim seen = Answering(Sub() f.TabControl1.SelectedIndex = 7)
+            Assert.Equal(msg, seen.Single())
             Assert.Same(f.TabPage1, f.TabControl1.SelectedTab)
             Assert.False(IsAnalysisCurrent)
-            Assert.Equal("Analysis Warning", shown)
+            ' A slab of no depth, as a new project has until the Slab page is filled in.
+            NewProject(0, 30, 30)
+            Assert.Equal("Span 1 Slab Depth Must be Greater Than 0 Inches, Please Revise the Slab Data", RunAnalysis())
         Finally
-            t.Dispose()
             f.Close()
         End Try
     End Sub
