@@ -918,26 +918,14 @@ Public Class MainForm
     ''' <summary>
     ''' Takes a loading entry into its field when it lies in the range its twin on DVLoadSpec or
     ''' DVLoadAppl checks; otherwise that form's warning is shown and the field keeps its value.
-    ''' An unchanged entry is no edit (Mono validates the boxes when the window closes).
+    ''' Only what the user typed is taken (TakeEntry).
     ''' </summary>
     Private Sub TakeLoading(box As TextBox, ByRef field As Single, low As Single, high As Single, warning As String, caption As String)
-        ' As on the data pages, only what the user typed is taken.
-        If Not box.Modified Then Exit Sub
-        box.Modified = False
         Try
             Dim v As Single = Val(box.Text)
-            If v <> field Then
-                If v < low Or v > high Then
-                    MessageBox.Show(warning, caption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Else
-                    field = v
-                    ProjectChanged()
-                End If
-            End If
-            box.Text = Str(field)
+            TakeEntry(box, field, v >= low And v <= high, warning, caption)
         Catch
-            MessageBox.Show("Entry Error, Please Revise Entry", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            box.Select()
+            EntryError(box)
         End Try
     End Sub
 
