@@ -167,7 +167,7 @@ Public Class MainForm
 
     Private Sub ExitTool_Click(sender As Object, e As EventArgs) Handles ExitTool.Click
         ValidateChildren()
-        If IsProjectChanged Then
+        If IsProjectChanged And Br.nspans <> 0 Then
             Select Case MessageBox.Show("Do you want to Save Project Input?", "V Slab", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case DialogResult.Cancel
                     Exit Sub

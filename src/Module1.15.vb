@@ -34,6 +34,7 @@ Partial Module Module1
         Br.Fc = Br_30.Fc
         Br.Cuwt = Br_30.Cuwt
         Br.EpoxyTop = Br_30.EpoxyTop
+        Br.EpoxyBottom = Br_30.EpoxyBottom
         Br.ELO = Br_30.ELO
         Br.Els = Br_30.Els
         Br.EDO = Br_30.EDO
@@ -180,6 +181,7 @@ Partial Module Module1
         Br.Fc = Br_40.Fc
         Br.Cuwt = Br_40.Cuwt
         Br.EpoxyTop = Br_40.EpoxyTop
+        Br.EpoxyBottom = Br_40.EpoxyBottom
         Br.ELO = Br_40.ELO
         Br.Els = Br_40.Els
         Br.EDO = Br_40.EDO

@@ -51,6 +51,21 @@ Public Class ProjectTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ExitBeforeAnyProjectOffersNoSave()
+        Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
+        f.Show()
+        Br = New V_Slab_5_Data
+        IsProjectChanged = True
+        Try
+            Assert.Empty(Answering(Sub() f.ExitTool.PerformClick()))
+            Assert.False(f.Visible)
+        Finally
+            f.Close()
+            IsProjectChanged = False
+        End Try
+    End Sub
+
     ''' <summary>Writes a project file the way SaveVSlab does, for a given version.</summary>
     Private Shared Sub WriteProject(path As String, version As Integer, data As Object, supports As Integer)
         Using fs As New FileStream(path, FileMode.Create)
@@ -76,7 +91,7 @@ Public Class ProjectTests
                 table &= CStr(i * 10 + j) & Chr(1)
             Next
         Next
-        Dim old As New V_Slab_40_Data With {.job = "Old", .nspans = 1}
+        Dim old As New V_Slab_40_Data With {.job = "Old", .nspans = 1, .EpoxyBottom = False}
         old.l(1) = 30
         WriteProject(path, 4, old, 2)
         V_Slab.My.Settings.LdSpliceTable = table
@@ -84,10 +99,12 @@ Public Class ProjectTests
         V_Slab.My.Settings.UserDevelopment = True
         Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
         f.Show()
+        Br.EpoxyBottom = True
         Try
             Dim seen = Answering(Sub() f.OpenToolStripButton.PerformClick(), FileName(path))
             Assert.Contains("Converting Version 4.0 to Version 5.0", seen(1))
             Assert.Equal("Old", Br.job)
+            Assert.False(Br.EpoxyBottom)
             Assert.Equal(51.0F, Br.LdTop(5))
             Assert.Equal(52.0F, Br.SpliceTop(5))
             Assert.Equal(53.0F, Br.LdBottom(5))
