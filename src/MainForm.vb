@@ -291,13 +291,19 @@ Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Span lengths of spans 1 to nspans only can be entered.
+    ''' Span lengths of spans 1 to nspans only can be entered. The Slab page recommends AASHTO
+    ''' LRFD's minimum depth of a slab with main reinforcement parallel to traffic for the longest
+    ''' span S: 1.2 (S + 10) / 30 ft for a simple span, (S + 10) / 30 ft but 0.54 ft at least when
+    ''' continuous.
     ''' </summary>
     Private Sub ShowSpans()
         For i = 1 To 9
             SpanBoxes(i - 1).Enabled = i <= Br.nspans
         Next
         Label191.Text = "Design Lanes (Road/12=" & stri2(Int(Br.Rwidth / 12)) & "):"
+        Dim s As Double = Br.l.Skip(1).Take(Br.nspans).DefaultIfEmpty(0).Max()
+        Dim t As Double = If(Br.nspans = 1, 1.2 * (s + 10) / 30, Math.Max((s + 10) / 30, 0.54))
+        Label26.Text = "Constant Depth Bridge = " & strs12(t * 12) & " (In.)"
     End Sub
 
     Private Sub TextBox0_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBox0.Validating
@@ -328,6 +334,7 @@ Public Class MainForm
                 If l > 0 Then
                     Br.l(i) = l
                     ProjectChanged()
+                    ShowSpans()
                 Else
                     MessageBox.Show("Span Length Must be Greater than Zero", "Span Length Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End If

@@ -766,6 +766,9 @@ Partial Module Module1
                 If Br.sslab(n) <= 0 Or Br.transL(n) <= 0 Or Br.transR(n) <= 0 Then Return "Support " & n & " Haunch Depth and Transition Lengths Must be Greater Than 0, Please Revise the Slab Data"
             Next n
         End If
+        ' A user-defined strip width is DVLoadSpec's 1 to 20 ft.
+        If Not Br.ISUseCalcW And (Br.ISUserWidth < 1 Or Br.ISUserWidth > 20) Then Return "Distribution Width Must be Between 1 and 20 Feet"
+        If Not Br.ESUseCalcW And (Br.ESUserWidth < 1 Or Br.ESUserWidth > 20) Then Return "Distribution Width Must be Between 1 and 20 Feet"
         ShowProgress(bar, 5)
         structuremodel()
         findinfluence()

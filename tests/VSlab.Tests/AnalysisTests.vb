@@ -113,6 +113,10 @@ Public Class AnalysisTests
             ' A slab of no depth, as a new project has until the Slab page is filled in.
             NewProject(0, 30, 30)
             Assert.Equal("Span 1 Slab Depth Must be Greater Than 0 Inches, Please Revise the Slab Data", RunAnalysis())
+            ' A user-defined strip width of 0, the stored width's default.
+            NewProject(15, 30, 30)
+            Br.ISUseCalcW = False : Br.ISUserWidth = 0
+            Assert.Equal("Distribution Width Must be Between 1 and 20 Feet", RunAnalysis())
         Finally
             f.Close()
         End Try

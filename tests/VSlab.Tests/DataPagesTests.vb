@@ -47,6 +47,22 @@ Public Class DataPagesTests
     End Sub
 
     <Fact>
+    Public Sub SlabPageRecommendsTheMinimumDepthOfTheLongestSpan()
+        Dim f = NewProject()
+        Try
+            f.Nspans.Value = 1
+            Enter(f.TextBox1, "30", f.TextBox0)
+            Assert.Equal("Constant Depth Bridge = 19.20 (In.)", f.Label26.Text)
+            f.Nspans.Value = 3
+            Enter(f.TextBox2, "40", f.TextBox3)
+            Enter(f.TextBox3, "30", f.TextBox0)
+            Assert.Equal("Constant Depth Bridge = 20.00 (In.)", f.Label26.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SlabPageStepsSpansAndHaunches()
         Dim f = NewProject()
         Try
