@@ -1826,23 +1826,6 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The cap is CapDrop deeper than the slab over the support (h as DesignCap takes it); d[+]
-    ''' reaches the bottom steel and d[-] the top steel.
-    ''' </summary>
-    Private Sub FindCapDepths(ByVal s As Integer)
-        Dim h As Single
-        If s = 1 Then
-            h = Support(s).CapDrop + Br.tslab(1)
-        ElseIf s = Br.nspans + 1 Then
-            h = Support(s).CapDrop + Br.tslab(Br.nspans)
-        Else
-            h = Support(s).CapDrop + SD(s, 0).h
-        End If
-        Support(s).dpos = h - Support(s).Bcentroid
-        Support(s).dneg = h - Support(s).Tcentroid
-    End Sub
-
-    ''' <summary>
     ''' A change of the shown support: the project must be saved again and the support's design
     ''' accepted again. The superstructure analysis does not read the supports.
     ''' </summary>

@@ -420,6 +420,23 @@ Partial Module Module1
             Next
         End If
     End Sub
+    ''' <summary>
+    ''' The cap is CapDrop deeper than the slab over the support (h as DesignCap takes it); d[+]
+    ''' reaches the bottom steel and d[-] the top steel.
+    ''' </summary>
+    Public Sub FindCapDepths(ByVal s As Integer)
+        Dim h As Single
+        If s = 1 Then
+            h = Support(s).CapDrop + Br.tslab(1)
+        ElseIf s = Br.nspans + 1 Then
+            h = Support(s).CapDrop + Br.tslab(Br.nspans)
+        Else
+            h = Support(s).CapDrop + SD(s, 0).h
+        End If
+        Support(s).dpos = h - Support(s).Bcentroid
+        Support(s).dneg = h - Support(s).Tcentroid
+    End Sub
+
     Public Sub GetPileSpa(s As Integer)
         Try
             Dim pileWidth As Single                      'width of lined up pile segments

@@ -449,8 +449,9 @@ Partial Module Module1
                              "Interior Pile Load (Kips)", strs12(.IntPile), "Minimum Live Pile Load (Kips)", strs12(.Uplift),
                              "Top Width b+ (In.)", strs12(.Bpos), "d+ (In.)", strs12(.dpos), "Bottom Width b- (In.)", strs12(.Bneg), "d- (In.)", strs12(.dneg),
                              "Cap Drop (In.)", strs12(.CapDrop), "Pavement Dead Load (Klf)", strs12(.PavementDL),
-                             "bv (In.)", If(.UseFb, "Flexure b (Min.)", strs12(.Bv)), "dv (In.)", If(.UseFd, "Flexure d (Min.)", strs12(.dv)),
-                             "Mu+ (K-Ft)", strs12(.Mupos / 12000), "As+ (Sq. In.)", strs13(.Aspos), "As+ for 1.2 Mcr (Sq. In.)", strs13(.AspMcr),
+                             "bv (In.)", If(.UseFb, "Flexure b (Min.)", strs12(.Bv)), "dv (In.)", If(.UseFd, "Flexure d (Min.)", strs12(.dv)))
+                    ' A wall is accepted without DesignCap: the cap design is a cap's alone.
+                    If .IsCap Then RptItems("Mu+ (K-Ft)", strs12(.Mupos / 12000), "As+ (Sq. In.)", strs13(.Aspos), "As+ for 1.2 Mcr (Sq. In.)", strs13(.AspMcr),
                              "Mu- (K-Ft)", strs12(.Muneg / 12000), "As- (Sq. In.)", strs13(.Asneg), "As- for 1.2 Mcr (Sq. In.)", strs13(.AsnMcr),
                              "Cantilever Mu (K-Ft)", strs12(.Mucant / 12000), "Cantilever As (Sq. In.)", strs13(.Ascant),
                              "Vu (Kips)", strs12(.Vu), "Av (Sq. In./Ft.)", strs13(.Av), "Cantilever Vu (Kips)", strs12(.Vucant), "Cantilever Av (Sq. In./Ft.)", strs13(.Avcant),

@@ -786,6 +786,14 @@ Partial Module Module1
         ShowProgress(bar, 90)
         If CalculateSteel() = 0 Then Return "The Interior Strip Steel Could Not Meet the Fatigue Limit, Please Revise the Slab Data"
         If CalculateEdgeSteel() = 0 Then Return "The Exterior Strip Steel Could Not Meet the Fatigue Limit, Please Revise the Slab Data"
+        ' The supports follow the analysis: pile layouts and loads, and the accepted caps designed
+        ' again; a cap that no longer passes is no longer accepted.
+        For n = 1 To Br.nspans + 1
+            FindCapDepths(n)
+            GetPileSpa(n)
+            getPileLoads(n)
+            If Support(n).IsDesigned And Support(n).IsCap Then Support(n).IsDesigned = DesignCap(n)
+        Next n
         ShowProgress(bar, 100)
         IsAnalysisCurrent = True
         Return ""

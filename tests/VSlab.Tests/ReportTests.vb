@@ -71,6 +71,32 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub AcceptedSupportsFollowTheProjectAndAWallPrintsNoCapDesign()
+        Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
+        f.Show()
+        Try
+            RatedProject()
+            Support(2).IsCap = False : Support(2).IsDesigned = True
+            Dim ext As Single = Support(1).ExtPile, mu As Single = Support(1).Mupos
+            ' A heavier wearing surface, the Substructure page not visited again.
+            Br.fws += 25 : f.ProjectChanged()
+            f.TabControl1.SelectedIndex = 9
+            Dim text = ReportText(f)
+            Assert.True(Support(1).ExtPile > ext And Support(1).Mupos > mu And Support(1).IsDesigned)
+            Assert.Contains(Format(Support(1).ExtPile, "0.00"), text)
+            Assert.Contains("Accepted Design of Support #2", text)
+            Assert.Equal(2, text.Split({"Mu+ (K-Ft)"}, StringSplitOptions.None).Length)
+
+            ' A cap the changed project fails is no longer accepted.
+            Support(1).PileSpaFt = 12 : Support(1).CapDrop = 3 : Support(1).Bpos = 12 : Support(1).Bneg = 12
+            Assert.Equal("", RunAnalysis())
+            Assert.False(Support(1).IsDesigned)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SuppressingDetailedHL93LeavesItOutOnTheNextVisit()
         Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
         Dim keep As Boolean = V_Slab.My.Settings.Suppress_HL
