@@ -4,6 +4,8 @@ Public Class MainForm
 
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CurrentVersion = "5.0"
+        ' The longest stock reinforcing bar, 60 ft: longer main bars are spliced.
+        MaxBarLength = 60
         BuildLabel.Text = "Build Version " & My.Application.Info.Version.ToString
         Licensename.Text = My.Settings.UserName
         If My.Settings.KeyCode <> "" Then
@@ -14,6 +16,9 @@ Public Class MainForm
         End If
         ReadLdSpliceTable()
         ReadVehicleDatabase()
+        ' Mono moves a label anchored neither top nor bottom up at every layout of its group box,
+        ' and Label26's text follows the spans.
+        Label26.Anchor = AnchorStyles.Top Or AnchorStyles.Right
 
         ' The release-date check runs in the hidden, minimized HelpWindow; without a network it
         ' keeps its default date.
@@ -1311,6 +1316,11 @@ Public Class MainForm
                 ResetBottomBars_E(LayoutMaxBar)
                 ResetTopBars(True, LayoutMaxBar)
                 ResetTopBars(False, LayoutMaxBar)
+                CalculateLdSplice()
+                For Each isIS In {True, False}
+                    SpliceLongBars(isIS, True)
+                    SpliceLongBars(isIS, False)
+                Next
                 Cursor = Cursors.Default
                 Br.IsFirstPass = False
                 LayoutSpans = SpanKey()
@@ -1621,8 +1631,6 @@ Public Class MainForm
             f.IsTopBar = If(top, -1, 0)
             f.DialogReturnFlag = If(outer And mate(i).Bar > 0, 1, 0)
             SpliceL = If(outer, If(mate(i).Bar > 0, mate(i).L - mate(i).Splice, 0), mate(i).Splice)
-            ' The longest stock reinforcing bar, 60 ft.
-            MaxBarLength = 60
             f.Text = "Edit Splice Bar - " & If(top, "SUPPORT #", "SPAN #") & i
             For n = 4 To 11
                 f.LdSpliceTable.Rows.Add("#" & n, Br.SpliceTop(n), Br.SpliceBottom(n))
@@ -1746,6 +1754,8 @@ Public Class MainForm
         Else
             ResetBottomBars_E(LayoutMaxBar)
         End If
+        CalculateLdSplice()
+        SpliceLongBars(InteriorStripLayout, sender Is ResetTop)
         Cursor = Cursors.Default
         BarsChanged()
     End Sub

@@ -593,6 +593,37 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' Splices the main bars of a fresh layout (no splice bars yet) of the interior (isIS) or
+    ''' exterior strip, top (supports 2 to nspans, support 2 alone for one span) or bottom (spans),
+    ''' that are longer than MaxBarLength: splice bars of the main bar's size at its ends, L1 and R1,
+    ''' then L2 and R2 while still needed, lapped by the project's splice length of that size
+    ''' (SpliceTop, SpliceBottom). The main and splice bars of a chain are of one length, so an
+    ''' 85 ft bar with 3 ft laps becomes three 30.333 ft bars; ChainBars places them.
+    ''' </summary>
+    Public Sub SpliceLongBars(ByVal isIS As Boolean, ByVal top As Boolean)
+        Dim b = StripBars(isIS)
+        Dim m, i, n, k As Integer, total, lap As Single
+        m = If(top, 0, 6)
+        For i = If(top, 2, 1) To If(top, Math.Max(2, Br.nspans), Br.nspans)
+            total = b(m)(i).L
+            lap = If(top, Br.SpliceTop(b(m)(i).Bar), Br.SpliceBottom(b(m)(i).Bar))
+            For n = 1 To 2
+                If b(m)(i).L <= MaxBarLength Then Exit For
+                ' L1 (m + 2) and R1 (m + 4) first, L2 (m + 3) and R2 (m + 5) with them after.
+                For k = m + 2 To m + 5
+                    If k Mod 2 = 0 Or n = 2 Then
+                        b(k)(i).Bar = b(m)(i).Bar
+                        b(k)(i).Reff = b(m)(i).Reff
+                        b(k)(i).L = (total + 2 * n * lap) / (2 * n + 1)
+                        b(k)(i).Splice = lap
+                    End If
+                Next
+                ChainBars(b, top, i)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Lays out the top bars of the interior (isIS) or exterior strip over supports 2 to nspans
     ''' (support 2 alone for one span) as ResetBottomBars_I does the bottom bars, starting from the
     ''' current top spacing: no splices, main bars from the end of the bridge or the middle of the

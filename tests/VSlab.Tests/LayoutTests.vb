@@ -136,6 +136,40 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub MainBarsLongerThanTheLongestBarAreSplicedAtTheirEnds()
+        Dim f As MainForm = V_Slab.My.MyProject.Forms.MainForm
+        f.Show()
+        NewVSlab()
+        Br.nspans = 2
+        For i = 1 To 2
+            Br.l(i) = 85 : Br.tslab(i) = 38
+        Next
+        IsAnalysisCurrent = False
+        Try
+            f.TabControl1.SelectedIndex = 6
+            f.TabControl1.SelectedIndex = 7
+            For Each b In {StripBars(True), StripBars(False)}
+                ' 170 ft over support 2 takes L1 to R2, 85 ft in a span L1 and R1, all of one length.
+                Assert.Equal({True, True, True, True}, {2, 3, 4, 5}.Select(Function(k) b(k)(2).Bar = b(0)(2).Bar).ToArray())
+                Assert.Equal({True, False, True, False}, {8, 9, 10, 11}.Select(Function(k) b(k)(1).Bar > 0).ToArray())
+                Assert.Equal(b(8)(1).L, b(6)(1).L, 3)
+                Assert.Equal(Br.SpliceBottom(b(6)(1).Bar), b(8)(1).Splice)
+                For Each k In {0, 2, 3, 4, 5, 6, 8, 10}
+                    Assert.InRange(b(k)(2 - k \ 6).L, 1, 60)
+                Next
+            Next
+            AssertProvidedMeetsRequired(ISBSCP, nISBSCP)
+            ' Reset Bottom lays the spliced bars out again.
+            Br.ISBBspliceR1(1).Bar = 0 : ChainBars(StripBars(True), False, 1)
+            f.InteriorStrip.PerformClick()
+            f.ResetBottom.PerformClick()
+            Assert.True(Br.ISBBspliceR1(1).Bar > 0 And Br.ISBBMain(1).L <= 60)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BarSpacingOutsideOneToEighteenInchesIsRefused()
         Dim f = LayoutPage()
         Try
