@@ -739,6 +739,14 @@ Partial Module Module1
         Next
 
 
+        DefaultLoadApplication()
+
+    End Sub
+
+    ''' <summary>
+    ''' The project takes the stored Loading Application defaults, DVLoadAppl's settings.
+    ''' </summary>
+    Public Sub DefaultLoadApplication()
         Br.DE_HL93 = My.Settings.DE_HL93
         Br.DE_rFactor = My.Settings.Use_rfactor
         Br.DE_SV = My.Settings.DE_SV
@@ -757,6 +765,5 @@ Partial Module Module1
         Br.LR_Fatigue = My.Settings.LR_Fatigue
         Br.LR_FWS = My.Settings.LR_FWS
         Br.LR_PhiCPhis = My.Settings.LR_PhicPhis
-
     End Sub
 End Module

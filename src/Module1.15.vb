@@ -525,24 +525,7 @@ Partial Module Module1
         Br.ESUserWidth = My.Settings.UserESW
         Br.ESDL = My.Settings.ESDead
 
-        Br.DE_HL93 = My.Settings.DE_HL93
-        Br.DE_rFactor = My.Settings.Use_rfactor
-        Br.DE_SV = My.Settings.DE_SV
-        Br.DE_ISLine = My.Settings.DE_ISLine
-        Br.DE_ESLine = My.Settings.DE_ESLine
-        Br.DE_ESDeadLine = My.Settings.DE_ESDeadLine
-        Br.DE_NoESVehicle = My.Settings.DE_NoESVehicle
-        Br.DE_Fatigue = My.Settings.DE_Fatigue
-        Br.LR_HL93 = My.Settings.LR_HL93
-        Br.LR_rFactor = My.Settings.LR_rFactor
-        Br.LR_SV = My.Settings.LR_SV
-        Br.LR_ISLine = My.Settings.LR_ISLine
-        Br.LR_ESLine = My.Settings.LR_ESLine
-        Br.LR_ESDeadLine = My.Settings.LR_ESDeadLine
-        Br.LR_NoESVehicle = My.Settings.LR_NoESVehicle
-        Br.LR_Fatigue = My.Settings.LR_Fatigue
-        Br.LR_FWS = My.Settings.LR_FWS
-        Br.LR_PhiCPhis = My.Settings.LR_PhicPhis
+        DefaultLoadApplication()
 
         ' Every support a project can have (nspans up to 9) starts from DVSubstr's values, and its
         ' shear width and depth are the flexure ones, as the Substructure Design page first shows.
