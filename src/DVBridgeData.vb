@@ -33,6 +33,9 @@ Public Class DVBridgeData
         TextBox11.Text = Str(My.Settings.twd)
         TextBox24.Text = Str(My.Settings.TExposureFactor)
         TextBox25.Text = Str(My.Settings.BExposureFactor)
+        ' Mono moves a label anchored neither top nor bottom up at every layout of its group box,
+        ' and Label191's text follows the roadway width.
+        Label191.Anchor = AnchorStyles.Top Or AnchorStyles.Right
 
     End Sub
 

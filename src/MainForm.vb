@@ -17,8 +17,9 @@ Public Class MainForm
         ReadLdSpliceTable()
         ReadVehicleDatabase()
         ' Mono moves a label anchored neither top nor bottom up at every layout of its group box,
-        ' and Label26's text follows the spans.
+        ' and the texts of Label26 and Label191 follow the spans and the roadway.
         Label26.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        Label191.Anchor = AnchorStyles.Top Or AnchorStyles.Right
 
         ' The release-date check runs in the hidden, minimized HelpWindow; without a network it
         ' keeps its default date.
