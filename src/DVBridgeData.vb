@@ -36,6 +36,7 @@ Public Class DVBridgeData
         ' Mono moves a label anchored neither top nor bottom up at every layout of its group box,
         ' and Label191's text follows the roadway width.
         Label191.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        Label191.Text = "Design Lanes (Road/12=" & stri2(Int(Rwidth / 12)) & "):"
 
     End Sub
 
