@@ -21,6 +21,7 @@ Public Class DVLoadAppl
     ''' the box again.
     ''' </summary>
     Public BR_DE_rFactor As Integer
+    Private DE_rFactorAtLoad As Integer
 
     Public BR_LR_HL93 As Boolean
     Public BR_LR_SV As Boolean
@@ -41,6 +42,7 @@ Public Class DVLoadAppl
         ' DE_rfactor is also data-bound to Use_rfactor with OnPropertyChanged, so toggling the box
         ' writes that setting as soon as the check changes.
         BR_DE_rFactor = CInt(My.MySettings.Default.Use_rfactor) 'Over SJC values considering Skew
+        DE_rFactorAtLoad = BR_DE_rFactor
         DE_rfactor.Checked = BR_DE_rFactor
         BR_DE_SV = My.MySettings.Default.DE_SV
         DE_SV.Checked = BR_DE_SV
@@ -138,9 +140,11 @@ Public Class DVLoadAppl
     End Sub
 
     ''' <summary>
-    ''' Closes without copying any BR_ field into the settings.
+    ''' Closes without copying any BR_ field into the settings, and puts back the Use_rfactor that the
+    ''' DE_rfactor binding wrote while the box was toggled.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        My.MySettings.Default.Use_rfactor = DE_rFactorAtLoad
         Me.Close()
     End Sub
 
