@@ -60,7 +60,7 @@ Public Class DVMaterials
             TextBox10.Select()
             Exit Sub
         End If
-        If ((Cuwt < 0.135) Or (Cuwt > 0.155)) Then
+        If ((Cuwt < 0.135F) Or (Cuwt > 0.155F)) Then
             MessageBox.Show("Reinforced Concrete Unit Weight Must be Between 0.135 and 0.155 kcf", "Reinforced Concrete Unit Weight Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             TextBox38.Select()
             Exit Sub

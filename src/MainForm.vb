@@ -645,7 +645,7 @@ Public Class MainForm
     Private Sub TextBox38_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBox38.Validating
         Try
             Dim v As Single = Val(TextBox38.Text)
-            TakeEntry(TextBox38, Br.Cuwt, v >= 0.135 And v <= 0.155, "Reinforced Concrete Unit Weight Must be Between 0.135 and 0.155 kcf", "Reinforced Concrete Unit Weight Warning")
+            TakeEntry(TextBox38, Br.Cuwt, v >= 0.135F And v <= 0.155F, "Reinforced Concrete Unit Weight Must be Between 0.135 and 0.155 kcf", "Reinforced Concrete Unit Weight Warning")
         Catch
             EntryError(TextBox38)
         End Try

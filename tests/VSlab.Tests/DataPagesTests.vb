@@ -112,6 +112,9 @@ Public Class DataPagesTests
             f.TabControl1.SelectedTab = f.TabPage3
             Enter(f.TextBox19, "5", f.TextBox38)
             Assert.Equal(5.0F, Br.Fc)
+            ' The upper limit itself is taken.
+            Assert.Empty(Answering(Sub() Enter(f.TextBox38, "0.155", f.TextBox19)))
+            Assert.Equal(0.155F, Br.Cuwt)
             Assert.Contains(strs50(1820 * Math.Sqrt(5)), f.LabelEc.Text)
             Dim fy As Single = Br.Fy
             Dim seen = Answering(Sub() Enter(f.TextBox10, "abc", f.TextBox38))
