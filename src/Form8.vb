@@ -37,14 +37,14 @@ Public Class Form8
         End If
 
 
-        ' Top bars compare Br.l at From - 1 and From, and report an error only when both sides
-        ' differ. Bottom bars compare only Br.l at From. Mirror compares the pairs crosswise.
+        ' Top bars compare Br.l at From - 1 and From, and report an error when either side
+        ' differs. Bottom bars compare only Br.l at From. Mirror compares the pairs crosswise.
         If IsCopy = -1 Then
             'Doing a Copy
             If TopBars.Checked Then
                 'Doing Top Bars
                 'Check if Span Lengths Match
-                If Br.l(From - 1) <> Br.l(Located - 1) And Br.l(From) <> Br.l(Located) Then
+                If Br.l(From - 1) <> Br.l(Located - 1) Or Br.l(From) <> Br.l(Located) Then
                     MessageBox.Show("Span Lengths to Copy Must Match", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
@@ -63,7 +63,7 @@ Public Class Form8
             If TopBars.Checked Then
                 'Doing Top Bars
                 'Check if Span Lengths Match
-                If Br.l(From - 1) <> Br.l(Located) And Br.l(From) <> Br.l(Located - 1) Then
+                If Br.l(From - 1) <> Br.l(Located) Or Br.l(From) <> Br.l(Located - 1) Then
                     MessageBox.Show("Span Lengths to Mirror Must Match", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
