@@ -388,7 +388,7 @@ Partial Module Module1
             If Support(i).UseDynamic Then u = Rumax(i) Else u = RumaxNoDynamic(i)
 
             Support(i).ExtPile = CSng(1.25 * (p * SkewWidth() + RDead(i) * (Br.Bwidth)) + RDfull(i) * (1.25 * (2 * Br.rail / 1000) + 1.5 * Br.fws * Br.Rwidth / 1000)) ' Pile 1 (= Pile 4)
-            Support(i).ExtPile += (s + o) * 2 * k + n * (Br.Bwidth - 2 * k)
+            Support(i).ExtPile += (s + q) * 2 * k + r * (Br.Bwidth - 2 * k)
             ' Dead and sidelap loads are shared equally by the nSpa + 1 piles. IntPile is copied
             ' from this before any truck loads are added.
             Support(i).ExtPile = Support(i).ExtPile / (Support(i).nSpa + 1)
@@ -403,9 +403,9 @@ Partial Module Module1
             t = sumSq / t
             g = CSng((Br.Bwidth - Br.Rwidth) / 2 / Math.Cos(Br.skew * 3.14159 / 180))   'Sidewalk edge to 1st wheel
             h = CSng(10 / Math.Cos(Br.skew * 3.14159 / 180))         'Wheel spacing
-            ' With NL*10 > Rwidth, the count falls to Int(Rwidth), one wheel line per foot of
+            ' With NL*10 > Rwidth, the count falls to Int(Rwidth/10), one wheel line per 10 ft of
             ' roadway. Otherwise it is NL.
-            If Br.NL * 10 > Br.Rwidth Then NWheels = CInt(Int(Br.Rwidth)) Else NWheels = CInt(Br.NL)   'Only allow one line of wheels per ft of width
+            If Br.NL * 10 > Br.Rwidth Then NWheels = CInt(Int(Br.Rwidth / 10)) Else NWheels = CInt(Br.NL)   'Only allow one line of wheels per 10 ft of width
             For jj = 1 To NWheels
                 v = CSng(SkewWidth() / 2 - (g + (jj - 0.5) * h))
                 ' The direct share u/(nSpa+1) plus the eccentric share. Only a positive total is
