@@ -188,7 +188,7 @@ Partial Module Module1
                     End If
                 Next
             Next
-            Support(s).Mupos = 12 * 1000 * (Support(s).Mupos + (WheelOut + RDI + ISL) * (ContactL * ContactL / 8 - CantSpa * CantSpa))
+            Support(s).Mupos = 12 * 1000 * (Support(s).Mupos + (WheelOut + RDI + ISL) * (ContactL * ContactL / 8 - CantSpa * CantSpa / 2))
         End If
 
         If Br.Fc <= 4 Then
@@ -640,8 +640,9 @@ Partial Module Module1
         End Try
 
 
+        Dim fs As System.IO.FileStream = Nothing
         Try
-            Dim fs As New System.IO.FileStream(dlg.FileName, System.IO.FileMode.Create)
+            fs = New System.IO.FileStream(dlg.FileName, System.IO.FileMode.Create)
             Dim formatter As New BinaryFormatter
 
             For i = 0 To 5
@@ -662,6 +663,7 @@ Partial Module Module1
             fs = Nothing
             formatter = Nothing
         Catch
+            If fs IsNot Nothing Then fs.Close()
             Return 0
         End Try
         Return 1
