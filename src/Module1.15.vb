@@ -337,6 +337,7 @@ Partial Module Module1
         Dim BrV5 As New V_Slab_5_Data
         Dim SVConvert(0 To 21) As SpecialVehicle
         Dim SupportsConvert(0 To 11) As CapData
+        Dim fs As System.IO.FileStream = Nothing
 
         Try
             ofd.RestoreDirectory = True
@@ -347,7 +348,7 @@ Partial Module Module1
             r = ofd.ShowDialog
 
             If r = Windows.Forms.DialogResult.OK And ofd.FileName.Length > 0 Then
-                Dim fs As New System.IO.FileStream(ofd.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                fs = New System.IO.FileStream(ofd.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
 
                 header = ""
@@ -432,6 +433,8 @@ Partial Module Module1
             End If
         Catch ex As Exception
             Return 0
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Return 1
