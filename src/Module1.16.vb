@@ -33,10 +33,11 @@ Partial Module Module1
         Dim min As Integer
         Dim TempSV(21) As SpecialVehicle
         Dim TempSupport(11) As CapData
+        Dim fs As FileStream = Nothing
 
         Try
             If My.Computer.FileSystem.FileExists(s) Then
-                Dim fs As New FileStream(s, FileMode.Open, FileAccess.Read)
+                fs = New FileStream(s, FileMode.Open, FileAccess.Read)
                 Dim Formatter As New BinaryFormatter
 
                 'First 6 chars need to be V_Slab
@@ -121,6 +122,8 @@ Partial Module Module1
         Catch
             OpenCMDLineInput = 0
             Exit Function
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
         OpenCMDLineInput = 1
     End Function
