@@ -442,19 +442,18 @@ Partial Module Module1
 
         Public ReadOnly Property Ec() As Single
             Get
-                ' Fc is read from the global Br, not from this instance, so every data object
-                ' returns the same modulus while Br is set. For Br.Fc = 4 this is 1820 × 2 = 3640.
+                ' Fc is read from this instance. For Fc = 4 this is 1820 × 2 = 3640.
                 ' An Fc of 0 gives 0, and a negative Fc gives NaN from Sqrt.
-                Return (1820 * Sqrt(Br.Fc)) 'concrete modulus of elasticity
+                Return (1820 * Sqrt(Fc)) 'concrete modulus of elasticity
             End Get
         End Property
         Public ReadOnly Property Ed() As Single 'edeck modulus of elasticity
             Get
                 Dim Edd As Single
-                ' EDO is read from this instance, but Eds comes from Br. When EDO is False the
+                ' EDO and Eds are both read from this instance. When EDO is False the
                 ' value falls back to Ec, so an unset Eds only matters when EDO is True.
                 If EDO Then
-                    Edd = Br.Eds
+                    Edd = Eds
                 Else
                     Edd = Ec()
                 End If
@@ -464,10 +463,10 @@ Partial Module Module1
         Public ReadOnly Property El() As Single 'eload modulus of elasticity
             Get
                 Dim Ell As Single
-                ' Same pattern as Ed: ELO is read from this instance, Els comes from Br, and Ec is
+                ' ELO and Els are both read from this instance, and Ec is
                 ' used when ELO is False.
                 If ELO Then
-                    Ell = Br.Els
+                    Ell = Els
                 Else
                     Ell = Ec()
                 End If
@@ -624,17 +623,17 @@ Partial Module Module1
 
         Public ReadOnly Property Ec() As Single
             Get
-                ' As in V_Slab_40_Data, Fc comes from Br rather than this instance. Br.Fc = 4
+                ' As in V_Slab_40_Data, Fc comes from this instance. Fc = 4
                 ' gives 3640.
-                Return (1820 * Sqrt(Br.Fc)) 'concrete modulus of elasticity
+                Return (1820 * Sqrt(Fc)) 'concrete modulus of elasticity
             End Get
         End Property
         Public ReadOnly Property Ed() As Single 'edeck modulus of elasticity
             Get
                 Dim Edd As Single
-                ' EDO is taken from this instance and Eds from Br. Ec is used when EDO is False.
+                ' EDO and Eds are taken from this instance. Ec is used when EDO is False.
                 If EDO Then
-                    Edd = Br.Eds
+                    Edd = Eds
                 Else
                     Edd = Ec()
                 End If
@@ -644,9 +643,9 @@ Partial Module Module1
         Public ReadOnly Property El() As Single 'eload modulus of elasticity
             Get
                 Dim Ell As Single
-                ' ELO is taken from this instance and Els from Br. Ec is used when ELO is False.
+                ' ELO and Els are taken from this instance. Ec is used when ELO is False.
                 If ELO Then
-                    Ell = Br.Els
+                    Ell = Els
                 Else
                     Ell = Ec()
                 End If
