@@ -103,6 +103,8 @@ Partial Module Module1
             For w = 0 To 14
                 EdgeSTD(span, w).mpos = 0
                 EdgeSTD(span, w).mneg = 0
+                EdgeSTD(span, w).vmax = 0
+                EdgeSTD(span, w).vmin = 0
 
                 EdgeFTK(span, w).mpos = 0
                 EdgeFTK(span, w).mneg = 0
@@ -277,6 +279,10 @@ Partial Module Module1
         wdist(2) = 14
         ' The rear axle at 44 fixes the rear spacing at 30 ft.
         wdist(3) = 44
+        For span = 1 To Br.nspans + 1    'Initialize member variables
+            Rfmax(span) = 0
+            Rfmin(span) = 0
+        Next span
         wheel_loading(nwhls, pwhl, wdist, Rfmax, Rfmin, FTK) 'move wheel truck along bridge; return most positive and negative lane moments in FTK
 
         For span = 1 To Br.nspans    'Designate max and min shear envelope

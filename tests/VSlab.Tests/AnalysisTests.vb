@@ -25,6 +25,7 @@ Public Class AnalysisTests
             Assert.True(IsAnalysisCurrent)
             Assert.Equal(100, f.AnalysisBar.Value)
             Dim mu = DE_I_LS(1, 6).Mupos, mneg = DE_I_LS(1, 14).Muneg, asp = DE_I(4, 1, 6).asp
+            Dim edgeShear = DE_E_LS(1, 0).Vumax
             Assert.True(mu > 0 And mneg < 0 And asp > AsTS(1) And DE_E(4, 2, 0).asn > AsTS(2))
 
             ' Nothing changed: no second run.
@@ -39,6 +40,12 @@ Public Class AnalysisTests
             Assert.True(f.AnalysisJustRan)
             Assert.True(DE_I_LS(1, 6).Mupos > 1.3 * mu And DE_I_LS(1, 14).Muneg < 1.3 * mneg)
             Assert.True(DE_I(4, 1, 6).asp > asp)
+
+            ' Back to 30 ft: the edge strip's shear is that of the first run again.
+            Br.l(1) = 30 : IsProjectChanged = True : IsAnalysisCurrent = False
+            f.TabControl1.SelectedIndex = 6
+            f.TabControl1.SelectedIndex = 7
+            Assert.Equal(edgeShear, DE_E_LS(1, 0).Vumax, 0.01)
         Finally
             f.Close()
         End Try
