@@ -72,6 +72,10 @@ Partial Module Module1
                     SumLoad(j, i).vmin = 0
                 Next
             Next
+            For j = 1 To Br.nspans + 1
+                RMax(j) = 0
+                RMin(j) = 0
+            Next
             ' Wheels are copied into the module arrays for wheel_loading. pwhl and wdist must hold
             ' at least nwhls entries, and any entries past nwhls keep the previous vehicle's
             ' values.
@@ -147,8 +151,8 @@ Partial Module Module1
                 If DummySVR < RuminNoDynamic(j) Then RuminNoDynamic(j) = DummySVR
                 ' Rumax, Rumin and the two NoDynamic arrays are only raised or lowered here, never
                 ' cleared. Whatever they hold on entry stays part of the envelope.
-                If RuFactor * SVRmaxSum(j) > Rumax(j) Then Rumax(j) = RuFactor * SVRmaxSum(j)
-                If RuFactor * SVRminSum(j) < Rumin(j) Then Rumin(j) = RuFactor * SVRminSum(j)
+                If RuFactor * SVRmax(k, j) > Rumax(j) Then Rumax(j) = RuFactor * SVRmax(k, j)
+                If RuFactor * SVRmin(k, j) < Rumin(j) Then Rumin(j) = RuFactor * SVRmin(k, j)
             Next
         Next
     End Sub

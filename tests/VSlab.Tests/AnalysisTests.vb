@@ -88,6 +88,25 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
+    Public Sub EachSpecialVehicleReactionTakesItsOwnLoadFactor()
+        NewProject(15, 30, 30)
+        ' A heavy vehicle at factor 1.0 (index 15) and a light one at 1.75 (index 0).
+        SV(1) = New SpecialVehicle With {.desc = "Heavy", .nwhls = 2, .strength = 15}
+        SV(1).pwhl(1) = 150 : SV(1).pwhl(2) = 150 : SV(1).wdist(2) = 14
+        SV(2) = New SpecialVehicle With {.desc = "Light", .nwhls = 1, .strength = 0}
+        SV(2).pwhl(1) = 10
+        Br.SVnum = 2 : Br.DE_SV = True
+        Try
+            Assert.Equal("", RunAnalysis())
+            Assert.True(SVRmax(1, 2) > 1.75 * SVRmax(2, 2))
+            Assert.Equal(SVRmax(1, 2), Rumax(2), 0.01)
+        Finally
+            SV(1) = Nothing : SV(2) = Nothing
+            Br.SVnum = 0
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SkewCorrectionReducesTheDesignMoment()
         NewProject(15, 30, 30)
         Br.skew = 30
