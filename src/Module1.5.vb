@@ -267,7 +267,7 @@ Partial Module Module1
             Case 10
                 bardia = 1.27
             Case 11
-                bardia = 1.44
+                bardia = 1.41
         End Select
 
     End Function

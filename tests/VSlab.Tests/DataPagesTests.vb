@@ -216,8 +216,8 @@ Public Class DataPagesTests
             Assert.Equal(1.56F, Br.LdTop(4), 3)
             f.TopEpoxy.Checked = True
             Assert.Equal(1.872F, Br.LdTop(4), 3)
-            ' #11 top epoxy: cover factor 1.44/3 = 0.48; cover 2.5 < 3*1.44, so 1.3*1.5 capped at 1.7.
-            Assert.Equal(2.4F * 1.44F * 30 * 0.48F * 1.7F / 12, Br.LdTop(11), 3)
+            ' #11 top epoxy: cover factor 1.41/3 = 0.47; cover 2.5 < 3*1.41, so 1.3*1.5 capped at 1.7.
+            Assert.Equal(2.4F * 1.41F * 30 * 0.47F * 1.7F / 12, Br.LdTop(11), 3)
         Finally
             f.Close()
         End Try
