@@ -169,6 +169,7 @@ Partial Module Module1
             lmin = Br.l(i) / 2
         End If
         'part B
+        tcut = 0
         Br.ESTBcut(i).ext2 = get_negext(i, DE_E(Br.ESTBcut(i).Bar - 4, i, 7).dneg, bardia(Br.ESTBcut(i).Bar))
         For k = kmin To kmax
             If ((_s <= DE_E(db - 4, i, k).asn) And (_s >= DE_E(db - 4, i, k + 1).asn)) Then
