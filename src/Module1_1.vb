@@ -537,6 +537,7 @@ Partial Module Module1
             alim = Br.l(i) / 2
         End If
 
+        cp = 0
         Br.ISTBcut(i).ext2 = get_negext(i, DE_I(Br.ISTBcut(i).Bar - 4, i, 7).dneg, bardia(Br.ISTBcut(i).Bar))
         For k = j To kr
             ' The required negative area falls away from the support, so this test is the reverse
