@@ -6,6 +6,7 @@
 Public Class DVSubstr
     Public IsCap As Boolean
     Public BRUseDynamic As Boolean
+    Private UseDynamicAtLoad As Boolean
     Public Bpos As Single
     Public Bneg As Single
     Public MinOH As Single
@@ -77,7 +78,9 @@ Public Class DVSubstr
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        ' None of the working fields is written to My.Settings on this path.
+        ' None of the working fields is written to My.Settings on this path. UsePileDynamic, which the
+        ' UseDynamic binding wrote while the box was toggled, is put back.
+        My.Settings.UsePileDynamic = UseDynamicAtLoad
         Me.Close()
     End Sub
 
@@ -92,6 +95,7 @@ Public Class DVSubstr
         MinOH = My.Settings.MinOH
         IsCap = My.Settings.IsCapType
         BRUseDynamic = My.Settings.UsePileDynamic
+        UseDynamicAtLoad = BRUseDynamic
         If BRUseDynamic = True Then UseDynamic.Checked = True Else UseDynamic.Checked = False
         'Set Default Values in Substructure Window
         TextBox27.Text = Str(Bpos)
