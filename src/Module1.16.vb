@@ -596,18 +596,18 @@ Partial Module Module1
         Public Bspa As Single
 
         Public Function get_Ec() As Single  'Modular ratio for concrete
-            get_Ec = 1820 * Sqrt(Br.Fc)
+            get_Ec = 1820 * Sqrt(Fc)
         End Function
         Public Function get_Ed() As Single
             If EDO = True Then
-                get_Ed = Br.Eds
+                get_Ed = Eds
             Else
                 get_Ed = get_Ec()
             End If
         End Function
         Public Function get_El() As Single
             If ELO = True Then
-                get_El = Br.Els
+                get_El = Els
             Else
                 get_El = get_Ec()
             End If
@@ -748,18 +748,18 @@ Partial Module Module1
         'End From PreVerion1_Loading_Structure
 
         Public Function get_Ec() As Single  'Modular ratio for concrete
-            get_Ec = 1820 * Sqrt(Br.Fc)
+            get_Ec = 1820 * Sqrt(Fc)
         End Function
         Public Function get_Ed() As Single
             If EDO = True Then
-                get_Ed = Br.Eds
+                get_Ed = Eds
             Else
                 get_Ed = get_Ec()
             End If
         End Function
         Public Function get_El() As Single
             If ELO = True Then
-                get_El = Br.Els
+                get_El = Els
             Else
                 get_El = get_Ec()
             End If
