@@ -1,5 +1,5 @@
 ''' <summary>
-''' Bridge, Slab, Material and Development pages of the main window (jobs J6 to J9).
+''' Bridge, Slab, Material and Development pages of the main window.
 ''' </summary>
 Public Class DataPagesTests
 

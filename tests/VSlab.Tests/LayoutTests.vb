@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The Reinforcing Layout page: first layout, bar edits, bar spacing, copies between strips and
-''' the load rating of the strips (jobs J14 and J15).
+''' the load rating of the strips.
 ''' </summary>
 Public Class LayoutTests
 

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 
 ''' <summary>
-''' The Start Page licence, New, Save and Open of a project (jobs J1 to J4).
+''' The Start Page licence, New, Save and Open of a project.
 ''' </summary>
 Public Class ProjectTests
 

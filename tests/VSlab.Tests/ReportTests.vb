@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Report Page (job J17): the report of the project as a PDF in PdfViewer1.
+''' The Report Page: the report of the project as a PDF in PdfViewer1.
 ''' </summary>
 Public Class ReportTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Substructure Design page (job J16): each support's inputs, pile loads, cap design and copy.
+''' The Substructure Design page: each support's inputs, pile loads, cap design and copy.
 ''' </summary>
 Public Class SubstructureTests
 

@@ -1,6 +1,5 @@
 ''' <summary>
-''' Loading pages and the special vehicles of the project and of the stored database (jobs J10
-''' to J12).
+''' Loading pages and the special vehicles of the project and of the stored database.
 ''' </summary>
 Public Class VehicleTests
 
