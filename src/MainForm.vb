@@ -459,13 +459,13 @@ Public Class MainForm
             Case Else
                 PBox0.BackgroundImage = FlatSlabPicture
         End Select
-        SlabDefn.Text = "Slab Definition - SPAN #" & CStr(Br.curspan)
+        SlabDefn.Text = "Slab Definition - SPAN #" & Br.curspan
         TextBox23.Text = Str(Br.tslab(Br.curspan))
         PrevSpan.Enabled = Br.curspan > 1
         NextSpan.Enabled = Br.curspan < Br.nspans
 
         HaunchDefn.Enabled = Br.slabtype <> 1 And Br.nspans > 1
-        HaunchDefn.Text = "Haunch Definition - SUPPORT #" & CStr(Br.curhaunch)
+        HaunchDefn.Text = "Haunch Definition - SUPPORT #" & Br.curhaunch
         TextBox35.Text = Str(Br.transL(Br.curhaunch))
         TextBox36.Text = Str(Br.transR(Br.curhaunch))
         TextBox34.Text = Str(Br.offsetL(Br.curhaunch))

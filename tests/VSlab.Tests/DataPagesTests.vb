@@ -148,8 +148,7 @@ Public Class DataPagesTests
             Assert.True(Br.UserDevelopment)
             Assert.True(f.DeftoCurTable.Enabled)
 
-            Dim cell = f.LdSpliceTable.Rows(1).Cells(3)
-            f.LdSpliceTable.CurrentCell = cell
+            f.LdSpliceTable.CurrentCell = f.LdSpliceTable.Rows(1).Cells(3)
             f.LdSpliceTable.BeginEdit(True)
             f.LdSpliceTable.EditingControl.Text = "4.5"
             f.LdSpliceTable.EndEdit()

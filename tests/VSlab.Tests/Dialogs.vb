@@ -23,8 +23,7 @@ Friend Module Dialogs
                         Dim answer As Action(Of Form) = Sub(x) Press(x, "OK")
                         If nextAnswer < answers.Length Then answer = answers(nextAnswer)
                         nextAnswer += 1
-                        Dim dialog As Form = d
-                        d.BeginInvoke(Sub() answer(dialog))
+                        d.BeginInvoke(Sub() answer(d))
                     End If
                 Next
             End Sub

@@ -155,7 +155,7 @@ Public Class LayoutTests
                 Assert.Equal(b(8)(1).L, b(6)(1).L, 3)
                 Assert.Equal(Br.SpliceBottom(b(6)(1).Bar), b(8)(1).Splice)
                 For Each k In {0, 2, 3, 4, 5, 6, 8, 10}
-                    Assert.InRange(b(k)(2 - k \ 6).L, 1, 60)
+                    Assert.InRange(b(k)(2 - k \ 6).L, 1, MaxBarLength)
                 Next
             Next
             AssertProvidedMeetsRequired(ISBSCP, nISBSCP)
@@ -163,7 +163,7 @@ Public Class LayoutTests
             Br.ISBBspliceR1(1).Bar = 0 : ChainBars(StripBars(True), False, 1)
             f.InteriorStrip.PerformClick()
             f.ResetBottom.PerformClick()
-            Assert.True(Br.ISBBspliceR1(1).Bar > 0 And Br.ISBBMain(1).L <= 60)
+            Assert.True(Br.ISBBspliceR1(1).Bar > 0 And Br.ISBBMain(1).L <= MaxBarLength)
         Finally
             f.Close()
         End Try

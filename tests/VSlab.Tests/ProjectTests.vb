@@ -88,7 +88,7 @@ Public Class ProjectTests
         Dim table As String = ""
         For i = 4 To 11
             For j = 1 To 4
-                table &= CStr(i * 10 + j) & Chr(1)
+                table &= (i * 10 + j) & Chr(1)
             Next
         Next
         Dim old As New V_Slab_40_Data With {.job = "Old", .nspans = 1, .EpoxyBottom = False}
