@@ -91,6 +91,8 @@ Partial Module Module1
             Rumin(span) = 0
             RumaxNoDynamic(span) = 0
             RuminNoDynamic(span) = 0
+            Rfmax(span) = 0
+            Rfmin(span) = 0
 
 
         Next span
@@ -279,10 +281,6 @@ Partial Module Module1
         wdist(2) = 14
         ' The rear axle at 44 fixes the rear spacing at 30 ft.
         wdist(3) = 44
-        For span = 1 To Br.nspans + 1    'Initialize member variables
-            Rfmax(span) = 0
-            Rfmin(span) = 0
-        Next span
         wheel_loading(nwhls, pwhl, wdist, Rfmax, Rfmin, FTK) 'move wheel truck along bridge; return most positive and negative lane moments in FTK
 
         For span = 1 To Br.nspans    'Designate max and min shear envelope
