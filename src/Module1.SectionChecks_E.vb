@@ -394,7 +394,7 @@ Partial Module Module1
                 ' − h + a)/(drev − a). Since Mfmin is not positive here, fsmin is zero or
                 ' negative. Otherwise it is 0.
                 If h - a < d Then
-                    fsmin = Mfmin / ((1 - k / 3) * drev) * (d - h + a) / (drev - a) / AsAtX
+                    fsmin = Mfmin / ((1 - k / 3) * drev) * (d - h + a) / (drev - a) / Asrev
                 Else
                     fsmin = 0
                 End If

@@ -219,6 +219,7 @@ Public Class LayoutTests
         SV(1) = New SpecialVehicle With {.desc = "Three Axles", .nwhls = 3}
         SV(1).pwhl(1) = 10 : SV(1).pwhl(2) = 20 : SV(1).pwhl(3) = 20
         SV(1).wdist(2) = 14 : SV(1).wdist(3) = 28
+        V_Slab.My.Settings.LR_Fatigue = 1
         Dim f = LayoutPage(1)
         Try
             ' Rows 1 and 2 are HL-93 (inventory and operating), row 3 the special vehicle.
@@ -229,7 +230,15 @@ Public Class LayoutTests
             ' No live moment at the end support.
             Assert.Equal(0, ISLR_B(3, 1, 1).X)
             Assert.Equal(99, ISLR_B(3, 1, 1).RF)
+            ' Under a reversed fatigue moment the bottom bars lie in the compression zone of the
+            ' top steel's section: their stress follows the moment, whatever their own area.
+            Dim reversed = Enumerable.Range(1, nISBR_Fatigue(1)).Select(Function(j) ISBR_Fatigue(1, j)).Where(Function(p) p.Mfneg < 0 AndAlso p.Fsmax > 0).ToList()
+            Assert.True(reversed.Select(Function(p) p.AsEff).Distinct().Count() > 1)
+            For Each p In reversed
+                Assert.Equal(reversed(0).Fsmin / reversed(0).Mfneg, p.Fsmin / p.Mfneg, 6)
+            Next
         Finally
+            V_Slab.My.Settings.LR_Fatigue = 0
             f.Close()
             SV(1) = Nothing
             Br.SVnum = 0
