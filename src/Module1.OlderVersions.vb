@@ -38,7 +38,7 @@ Partial Module Module1
         Try
             If My.Computer.FileSystem.FileExists(s) Then
                 fs = New FileStream(s, FileMode.Open, FileAccess.Read)
-                Dim Formatter As New BinaryFormatter
+                Dim Formatter As New BinaryFormatter With {.Binder = New ProjectFileBinder}
 
                 'First 6 chars need to be V_Slab
                 str = ""

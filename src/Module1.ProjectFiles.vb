@@ -349,7 +349,7 @@ Partial Module Module1
 
             If r = Windows.Forms.DialogResult.OK And ofd.FileName.Length > 0 Then
                 fs = New System.IO.FileStream(ofd.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter() With {.Binder = New ProjectFileBinder}
 
                 header = ""
                 For i = 0 To 5
@@ -547,5 +547,27 @@ Partial Module Module1
         Next
         SaveFile = ""
     End Sub
+
+    ''' <summary>
+    ''' Lets a project file name only this program's own types and the primitive values, strings
+    ''' and arrays of them that SaveVSlab writes: any other type stops the read before it is made.
+    ''' </summary>
+    Public Class ProjectFileBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim name As String = New System.Reflection.AssemblyName(assemblyName).Name
+            Dim own As Boolean = name = GetType(ProjectFileBinder).Assembly.GetName().Name
+            Dim t As Type = If(own OrElse name = "mscorlib", Type.GetType(typeName & ", " & assemblyName), Nothing)
+            Dim e As Type = t
+            Do While e IsNot Nothing AndAlso e.IsArray
+                e = e.GetElementType()
+            Loop
+            If e Is Nothing OrElse Not (own OrElse e.IsPrimitive OrElse e Is GetType(String)) Then
+                Throw New System.Runtime.Serialization.SerializationException(typeName & " is not part of a project file")
+            End If
+            Return t
+        End Function
+    End Class
 
 End Module

@@ -45,6 +45,12 @@ Public Class ProjectTests
             Assert.Equal("Round Trip", Br.job)
             Assert.Equal(42.0, Br.l(1))
             Assert.Equal(24.0F, Support(2).CapDrop)
+
+            ' A file naming a type that no project holds is refused before that type is made.
+            WriteProject(path, 5, New Foreign, 0)
+            Dim seen = Answering(Sub() f.OpenToolStripButton.PerformClick(), FileName(path))
+            Assert.Contains("An Error Occurred Opening the File", seen(1))
+            Assert.False(Foreign.Made)
         Finally
             f.Close()
             File.Delete(path)
@@ -65,6 +71,17 @@ Public Class ProjectTests
             IsProjectChanged = False
         End Try
     End Sub
+
+    ''' <summary>A type from outside the program, that notes when a copy of it is read.</summary>
+    <Serializable>
+    Private Class Foreign
+        Public Shared Made As Boolean
+
+        <Runtime.Serialization.OnDeserialized>
+        Private Sub Deserialized(c As Runtime.Serialization.StreamingContext)
+            Made = True
+        End Sub
+    End Class
 
     ''' <summary>Writes a project file the way SaveVSlab does, for a given version.</summary>
     Private Shared Sub WriteProject(path As String, version As Integer, data As Object, supports As Integer)
@@ -134,6 +151,14 @@ Public Class ProjectTests
             Dim seen = Answering(Sub() f.Show())
             f.Close()
             Assert.Contains("Not Found", seen.Single())
+
+            WriteProject(path, 5, New Foreign, 0)
+            CmdLineFile = path
+            f = V_Slab.My.MyProject.Forms.MainForm
+            seen = Answering(Sub() f.Show())
+            f.Close()
+            Assert.Contains("An Error Occurred Opening", seen.Single())
+            Assert.False(Foreign.Made)
         Finally
             CmdLineFile = ""
             File.Delete(path)
